@@ -1,0 +1,87 @@
+Namespace Solratra.Zalvaria.Jigyosyo.UI.Benefit
+Partial Class BenefitInputControl
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents DropDownButton10 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents DropDownButton19 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents icmb_CareManager As GrapeCity.Win.Editors.GcComboBox
+    Friend WithEvents lbl_CareManager As System.Windows.Forms.Label
+    Friend WithEvents ied_SikyuuGendo As GrapeCity.Win.Editors.GcTextBox
+    Friend WithEvents GcShortcut1 As GrapeCity.Win.Editors.GcShortcut
+    Friend WithEvents ied_HokensyaNo As GrapeCity.Win.Editors.GcTextBox
+    Friend WithEvents DropDownButton9 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents DropDownButton11 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents ied_HihokensyaName As GrapeCity.Win.Editors.GcTextBox
+    Friend WithEvents DropDownButton8 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents ied_SakuseiKbn As GrapeCity.Win.Editors.GcTextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents grp_Consignment As System.Windows.Forms.GroupBox
+    Friend WithEvents icmb_ConsignmentOffice As GrapeCity.Win.Editors.GcComboBox
+    Friend WithEvents DropDownButton20 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents lbl_ConsignmentOffceNo As System.Windows.Forms.Label
+    Friend WithEvents icmb_ConsignmentCareManager As GrapeCity.Win.Editors.GcComboBox
+    Friend WithEvents DropDownButton21 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents lbl_ConsignmentCareManager As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents idt_GendoKikanFrom As GrapeCity.Win.Editors.GcDateTime
+    Friend WithEvents DropDownButton3 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents idt_GendoKikanTo As GrapeCity.Win.Editors.GcDateTime
+    Friend WithEvents DropDownButton4 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents icmb_Yokaigodo As GrapeCity.Win.Editors.GcComboBox
+    Friend WithEvents DropDownButton5 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents lbl_10 As System.Windows.Forms.Label
+    Friend WithEvents lbl_09 As System.Windows.Forms.Label
+    Friend WithEvents lbl_08 As System.Windows.Forms.Label
+    Friend WithEvents lbl_03 As System.Windows.Forms.Label
+    Friend WithEvents btn_Delete As System.Windows.Forms.Button
+    Friend WithEvents btn_Up As System.Windows.Forms.Button
+    Friend WithEvents btn_Down As System.Windows.Forms.Button
+    Friend WithEvents tab_Left As GrapeCity.Win.Containers.GcTabControl
+    Friend WithEvents tab_p_Guide As GrapeCity.Win.Containers.GcTabPage
+    Friend WithEvents WebBrowser As AxSHDocVw.AxWebBrowser
+    Friend WithEvents tab_p_SakuseiJouhou As GrapeCity.Win.Containers.GcTabPage
+    Friend WithEvents lbl_01 As System.Windows.Forms.Label
+    Friend WithEvents icmb_InfoKbn As GrapeCity.Win.Editors.GcComboBox
+    Friend WithEvents DropDownButton2 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents lbl_02 As System.Windows.Forms.Label
+    Friend WithEvents ied_Date As GrapeCity.Win.Editors.GcTextBox
+    Friend WithEvents DropDownButton6 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents spr_JigyosyoList As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents spr_JigyosyoList_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents grp_Copy As System.Windows.Forms.GroupBox
+    Friend WithEvents btn_Correction As System.Windows.Forms.Button
+    Friend WithEvents btn_Cancellation As System.Windows.Forms.Button
+    Friend WithEvents btn_Right As System.Windows.Forms.Button
+    Friend WithEvents ied_ServiceSyuruiName As GrapeCity.Win.Editors.GcTextBox
+    Friend WithEvents DropDownButton16 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents ied_ServiceSyuruiCode As GrapeCity.Win.Editors.GcTextBox
+    Friend WithEvents DropDownButton15 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents ied_SiteiKijunKubun As GrapeCity.Win.Editors.GcTextBox
+    Friend WithEvents DropDownButton14 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents ied_JigyosyoName As GrapeCity.Win.Editors.GcTextBox
+    Friend WithEvents DropDownButton13 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents ied_JigyoshoNo As GrapeCity.Win.Editors.GcTextBox
+    Friend WithEvents DropDownButton12 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents ied_KijunGaitouKei As GrapeCity.Win.Editors.GcTextBox
+    Friend WithEvents DropDownButton18 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents ied_SiteiKei As GrapeCity.Win.Editors.GcTextBox
+    Friend WithEvents DropDownButton17 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents inm_Tanisuu As GrapeCity.Win.Editors.GcNumber
+    Friend WithEvents DropDownButton1 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents GcNumberValidator1 As GrapeCity.Win.Editors.GcNumberValidator
+    Friend WithEvents ied_Goukei As GrapeCity.Win.Editors.GcTextBox
+    Friend WithEvents DropDownButton7 As GrapeCity.Win.Editors.DropDownButton
+    Friend WithEvents btn_Commit As System.Windows.Forms.Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents lbl_24 As System.Windows.Forms.Label
+    Friend WithEvents spr_ServiceList_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents spr_ServiceList As FarPoint.Win.Spread.FpSpread
+
+    Friend WithEvents btn_Return As System.Windows.Forms.Button
+    Friend WithEvents lbl_KijunGaitouKei As System.Windows.Forms.Label
+    Friend WithEvents lbl_SiteiKei As System.Windows.Forms.Label
+    Friend WithEvents lbl_14 As System.Windows.Forms.Label
+End Class
+End Namespace
