@@ -93,6 +93,9 @@ Public Class CodeNameMaster
     Private Const NPSupportExpenseCodeBeFor202403 As String = "A100"
     Private Const NPSupportExpenseCodeAft202403 As String = "A101"
 
+    '処遇改善加算の区分グループ
+    Private Const SyoguKaizenKasanListSortCode As String = "A082"
+
     ''' <summary>
     ''' Created when the type is initialised, so there is one instance and one set of caches for
     ''' the whole process.
@@ -1278,6 +1281,18 @@ Public Class CodeNameMaster
             codeNamesMap.Add(NPSupportExpenseCodeAft202403, NPSupportExpenseCodeAft202403s)
         End If
         Return CType(codeNamesMap(NPSupportExpenseCodeAft202403), IList)
+    End Function
+
+    ''/' <summary>
+    ' 処遇改善加算の区分グループリストを返す
+    ' </summary>
+    ' <returns>処遇改善加算の区分グループリスト</returns>
+    Public Function GetSyoguKaizenKasanListSorts() As IList
+        If codeNamesMap.ContainsKey(SyoguKaizenKasanListSortCode) = False Then
+            Dim syoguKaizenKasanListSorts As IList = GetCode1Names(SyoguKaizenKasanListSortCode)
+            codeNamesMap.Add(SyoguKaizenKasanListSortCode, syoguKaizenKasanListSorts)
+        End If
+        Return CType(codeNamesMap(SyoguKaizenKasanListSortCode), IList)
     End Function
 
 End Class
