@@ -21,6 +21,24 @@ Public Class InvoiceSevenOfferService
 		PreventionH2404
 		NursingH2704
 		PreventionH2704
+		'平成27年4月以降の居宅介護支援（"43"・様式第七・12号）：画面が比較する名前
+		HomeSpecificOffice = NursingH2704
+		CareManagmentCreation = NursingH2704
+		InvoiceSevenService7 = NursingH2704
+		InvoiceSeven = NursingH2704
+		SevenService = NursingH2704
+		IsSeven = NursingH2704
+		InvoiceSeven2Service = NursingH2704
+		SEVEN = NursingH2704
+		'平成27年4月以降の介護予防支援（"46"・様式第七の二・24号）：画面が比較する名前
+		ProtectionSpecificOffice = PreventionH2704
+		AssistManagmentCreation = PreventionH2704
+		InvoiceSevenService8 = PreventionH2704
+		MonthTabler = PreventionH2704
+		NursingPrevention = PreventionH2704
+		Others = PreventionH2704
+		InvoiceSeven3Service = PreventionH2704
+		SEVEN_TWO = PreventionH2704
 	End Enum
 
 	''' <summary>

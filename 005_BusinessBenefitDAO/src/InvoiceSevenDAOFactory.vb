@@ -1,4 +1,3 @@
-Imports DAO = Business.Benefit.DAO
 
 ''' <summary>
 ''' 給付管理機能のDAOファクトリクラスです

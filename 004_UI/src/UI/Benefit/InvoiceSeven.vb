@@ -1,4 +1,4 @@
-Namespace UI.Benefit
+Namespace Global.Business.Benefit.TO
 ''' <summary>
 ''' Holds one client's invoice data. Every string field starts as "" rather than Nothing, so a
 ''' getter returns "" until its setter is called; User starts as Nothing.
@@ -72,6 +72,9 @@ Public Class InvoiceSeven
     End Sub
 End Class
 
+End Namespace
+
+Namespace UI.Benefit
 ''' <summary>
 ''' 入力チェッククラス
 ''' </summary>

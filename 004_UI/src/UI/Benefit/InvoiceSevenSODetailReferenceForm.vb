@@ -806,7 +806,7 @@ Public Class InvoiceSevenSODetailReferenceForm
             Case 3, 5
                 ' This allows digits, Backspace and Ctrl+C only. The filtered character is
                 ' dropped.
-                If e.KeyChar Like "[0-9]" OrElse e.KeyChar = ControlChars.Back OrElse e.KeyChar = ControlChars.Cancel Then
+                If e.KeyChar Like "[0-9]" OrElse e.KeyChar = ControlChars.Back OrElse e.KeyChar = ChrW(3) Then
                     e.Handled = False
                 Else
                     e.Handled = True
@@ -814,7 +814,7 @@ Public Class InvoiceSevenSODetailReferenceForm
             Case 8
                 ' The memo accepts only ASCII letters, digits, comma and period, plus Backspace
                 ' and Ctrl+C.
-                If e.KeyChar Like "[a-zA-Z,.0-9]" OrElse e.KeyChar = ControlChars.Back OrElse e.KeyChar = ControlChars.Cancel Then
+                If e.KeyChar Like "[a-zA-Z,.0-9]" OrElse e.KeyChar = ControlChars.Back OrElse e.KeyChar = ChrW(3) Then
                     e.Handled = False
                 Else
                     e.Handled = True

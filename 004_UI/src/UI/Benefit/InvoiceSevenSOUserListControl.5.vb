@@ -255,7 +255,7 @@ Partial Public Class InvoiceSevenSOUserListControl
         '請求情報リスト
         Dim controllerData As New Controller.Benefit.DataController()
 
-        Dim tmpJigyousya As Ledger.MOffice.TO.Office
+        Dim tmpJigyousya As Global.Business.Ledger.MOffice.TO.Office
         tmpJigyousya = controllerData.GetLoginOffice
 
         Dim cy As Sender.ClaimYearInfo
@@ -739,7 +739,7 @@ Partial Public Class InvoiceSevenSOUserListControl
             Dim selectIn As InvoiceSevenSOResult
             selectIn = Me.spr_AfterInvoiceSevenSO.Rows(Me.spr_AfterInvoiceSevenSO.SelectedRows().Item(0).Index).Cells(5).Value
 
-            Dim selectInvoiceSevenSO As Ledger.MUser.TO.User
+            Dim selectInvoiceSevenSO As Global.Business.Ledger.MUser.TO.User
             selectInvoiceSevenSO = invoiceSevenSOController.GetUser(selectIn.GetInsuredNo, selectIn.GetInsuranceNo)
 
             '１件削除する
