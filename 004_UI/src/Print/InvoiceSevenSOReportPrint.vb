@@ -56,7 +56,6 @@ Namespace UI.Print
                     basic.GetUser().GetGenderName(), _
                     careState.GetCareStateName(), _
                     DateUtil.ToJapaneseDate(careState.GetStartDate()) & "～" & DateUtil.ToJapaneseDate(careState.GetEndDate()), _
-                    basic.GetInsureBenefitRate().ToString(), _
                     If(publicExpense Is Nothing, "", publicExpense.GetDefrayerNo()), _
                     If(publicExpense Is Nothing, "", publicExpense.GetBeneficiaryNo())))
 

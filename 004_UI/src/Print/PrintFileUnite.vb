@@ -93,7 +93,7 @@ Namespace UI.Print
         Private Shared Sub PrintReport(ByVal reportPath As String, ByVal copies As Integer, ByVal preview As Boolean)
             Dim capsule As XElement = Load(reportPath)
             Dim styles As List(Of XElement) = capsule.Elements("report").ToList()
-            Dim kind As String = Path.GetFileNameWithoutExtension(reportPath)
+            Dim kind As String = Path.GetFileNameWithoutExtension(ReportFile.LocalPath(reportPath))
 
             For Each entry As XElement In capsule.Elements("entry")
                 Dim writer As PrintEngine.ReportWriter = Nothing

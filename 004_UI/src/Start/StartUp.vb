@@ -18,8 +18,8 @@ Namespace UI
     End Module
 
     ''' <summary>
-    ''' メニュー。給付管理票・様式第七・様式第七の二・様式第七の三の一覧画面を開き、
-    ''' 閉じる時は開いている画面に問い合わせます。
+    ''' メニュー。給付管理票・様式第七・様式第七の二・様式第七の三の一覧画面を、メニューを Owner として開きます
+    ''' （台帳画面は一覧画面の Owner の下に開かれます）。閉じる時は開いている画面に問い合わせます。
     ''' </summary>
     Public Class MenuForm
         Inherits Form
@@ -31,10 +31,18 @@ Namespace UI
             Me.StartPosition = FormStartPosition.CenterScreen
             Me.FormBorderStyle = FormBorderStyle.FixedSingle
             Me.MaximizeBox = False
-            AddEntry("給付管理票", 0, Sub() OpenScreen(New Benefit.BenefitUserListControl()))
+            AddEntry("給付管理票", 0, Sub()
+                                         Dim screen As New Benefit.BenefitUserListControl()
+                                         screen.Owner = Me
+                                         screen.Show(CType(Me, IUIObserver))
+                                     End Sub)
             AddEntry("様式第七", 1, Sub() OpenSeven("43"))
             AddEntry("様式第七の二", 2, Sub() OpenSeven("46"))
-            AddEntry("様式第七の三", 3, Sub() OpenScreen(New Benefit.InvoiceSevenSOUserListControl()))
+            AddEntry("様式第七の三", 3, Sub()
+                                           Dim screen As New Benefit.InvoiceSevenSOUserListControl()
+                                           screen.Owner = Me
+                                           screen.Show(CType(Me, IUIObserver))
+                                       End Sub)
         End Sub
 
         Private Sub AddEntry(ByVal text As String, ByVal index As Integer, ByVal open As Action)
@@ -49,11 +57,6 @@ Namespace UI
         Private Sub OpenSeven(ByVal serviceKindCode As String)
             Dim screen As New Benefit.InvoiceSevenUserListControl()
             screen.serviceKindCode = serviceKindCode
-            OpenScreen(screen)
-        End Sub
-
-        ''' <summary>一覧画面をメニューの下に開きます（台帳画面は画面の Owner の下に開かれます）。</summary>
-        Public Sub OpenScreen(ByVal screen As Object)
             screen.Owner = Me
             screen.Show(CType(Me, IUIObserver))
         End Sub
