@@ -32,6 +32,7 @@ load() {
 }
 case "${1:-start}" in
   start) start ;;
+  status) if [ -S "$sock" ] && cli -e 'select 1' >/dev/null 2>&1; then echo up; else echo down; fi ;;
   stop) if [ -f "$run/mariadb.pid" ]; then kill "$(cat "$run/mariadb.pid")" 2>/dev/null || true; sleep 1; fi ;;
   reset) start; load "${2:-carebilling}" ;;
   ensure) start; cli -e "use \`${2:-carebilling}\`" 2>/dev/null || load "${2:-carebilling}" ;;

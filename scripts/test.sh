@@ -2,8 +2,9 @@
 # Builds everything and runs the tests against a private MariaDB (started here, stopped afterwards).
 set -u
 top=$(cd "$(dirname "$0")/.." && pwd); cd "$top"
+running=$(bash scripts/db.sh status 2>/dev/null)
 bash scripts/db.sh reset carebilling_test >/dev/null || { echo "database start failed"; exit 1; }
-trap 'bash scripts/db.sh stop' EXIT
+[ "$running" = up ] || trap 'bash scripts/db.sh stop' EXIT
 dotnet build CareBilling.slnx -v q -nologo 2>&1 | grep -E ' error |Build succeeded|Warn|Error' | sort -u | tail -40
 dotnet build tests/Tests.vbproj -v q -nologo 2>&1 | grep -E ' error |Build succeeded' | sort -u | tail -40
 out=tests/bin/Debug/net48
