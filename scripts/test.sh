@@ -3,18 +3,18 @@
 set -u
 top=$(cd "$(dirname "$0")/.." && pwd); cd "$top"
 running=$(bash scripts/db.sh status 2>/dev/null)
-bash scripts/db.sh reset carebilling_test >/dev/null || { echo "database start failed"; exit 1; }
+db=${TEST_DB:-carebilling_test}
+bash scripts/db.sh reset "$db" >/dev/null || { echo "database start failed"; exit 1; }
 [ "$running" = up ] || trap 'bash scripts/db.sh stop' EXIT
 dotnet build CareBilling.slnx -v q -nologo 2>&1 | grep -E ' error |Build succeeded|Warn|Error' | sort -u | tail -40
 dotnet build tests/Tests.vbproj -v q -nologo 2>&1 | grep -E ' error |Build succeeded' | sort -u | tail -40
-out=tests/bin/Debug/net48
+out=tests/bin${BUILDTAG:+-$BUILDTAG}/Debug/net48
 [ -f "$out/Tests.dll" ] || { echo "0 passed, 1 failed"; exit 1; }
 runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48 2>/dev/null | head -1)
-cp -r Report "$out/" 2>/dev/null || true
-export CAREBILLING_CONNECTION="Server=127.0.0.1;Port=${DB_PORT:-3307};Database=carebilling_test;User ID=care;Password=care;CharacterSet=utf8mb4"
+export CAREBILLING_CONNECTION="Server=127.0.0.1;Port=${DB_PORT:-3307};Database=$db;User ID=care;Password=care;CharacterSet=utf8mb4"
 export MONO_IOMAP=all
 log=$(mktemp)
-xvfb-run -a mono "$runner/xunit.console.exe" "$out/Tests.dll" -noshadow -parallel none 2>&1 | tee "$log"
+xvfb-run -a mono "$runner/xunit.console.exe" "$out/Tests.dll" -noshadow -parallel none "$@" 2>&1 | tee "$log"
 sum=$(grep -E 'Total: [0-9]+' "$log" | tail -1)
 total=$(echo "$sum" | sed -E 's/.*Total: ([0-9]+).*/\1/'); failed=$(echo "$sum" | sed -E 's/.*Failed: ([0-9]+).*/\1/'); errors=$(echo "$sum" | sed -E 's/.*Errors: ([0-9]+).*/\1/'); skipped=$(echo "$sum" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
 [ -n "$sum" ] || { total=0; failed=1; errors=0; skipped=0; }
