@@ -2,7 +2,7 @@
 -- with exactly the columns that SQL uses (MariaDB 10.11, InnoDB, utf8mb4).
 -- Loaded by `bash scripts/db.sh reset` into a freshly created database, then db/parts/*.sql, then
 -- db/seed.sql. Other parts add columns to these tables only with ALTER TABLE in their db/parts file.
--- Access's IIF needs no stored function: the AccessBridge rewrites IIF( to IF( (stubs/AccessBridge/AccessSql.vb).
+-- Access's IIF(cond, a, b) (BenefitCreationInfoDAO.vb:164,166; ClaimYearDAO.vb:2450) is the stored function IIF at the end.
 SET NAMES utf8mb4;
 
 -- ===================================================================
@@ -255,3 +255,11 @@ CREATE TABLE T1MST05 (
   DB_TKYSTA_YMD     VARCHAR(8)   NULL,
   DB_TKYEND_YMD     VARCHAR(8)   NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- Access IIF(cond, a, b): a NULL condition gives b, as in Access.
+DELIMITER //
+CREATE FUNCTION IIF(cond INT, a VARCHAR(255), b VARCHAR(255))
+  RETURNS VARCHAR(255)
+  DETERMINISTIC NO SQL SQL SECURITY INVOKER
+  RETURN IF(cond, a, b)//
+DELIMITER ;

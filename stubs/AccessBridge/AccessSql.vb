@@ -7,7 +7,6 @@ Imports System.Text.RegularExpressions
 ''' <summary>
 ''' Access の SQL を MariaDB 向けに書き換える。対象は 005/006 の SQL が使う次の書き方だけ:
 ''' ・「?WHERE」のように ? の直後に語が続く(InvoiceSevenSOCreationInfoDAO.vb:412-413)
-''' ・IIF(条件, a, b) → IF(条件, a, b)(BenefitCreationInfoDAO.vb:164,166 / ClaimYearDAO.vb:2450)
 ''' ・列 + '文字列' の文字列連結 → CONCAT(InvoiceSevenInfoDAO.vb:253-254)
 ''' ・FROM 一覧で「T AS X, U AS Y, X INNER|LEFT JOIN Y ON (...)」と別名で結合する形 → 通常の JOIN の連なり
 '''   (005 の 8 つ・ClaimYearDAO の 14 の SQL。例 BenefitCreationInfoDAO.vb:178-185, ClaimYearDAO.vb:1498-1504)
@@ -34,7 +33,6 @@ Friend Module AccessSql
                                                    Return ChrW(1) & (literals.Count - 1) & ChrW(1)
                                                End Function)
         s = Regex.Replace(s, "\?(?=\w)", "? ")
-        s = Regex.Replace(s, "\bIIF\s*\(", "IF(", Opts)
         s = Regex.Replace(s, "([\w.]+)\s*\+\s*(" & ChrW(1) & "\d+" & ChrW(1) & ")", "CONCAT($1, $2)")
         s = FixFromLists(s)
         Return Masked.Replace(s, Function(m) literals(CInt(m.Groups(1).Value)))

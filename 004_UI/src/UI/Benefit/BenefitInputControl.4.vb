@@ -366,6 +366,8 @@ Partial Public Class BenefitInputControl
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub Spr_JigyosyoList_ScrollBar_Load(ByVal datagrid As DataGridView)
+        ' Mono の DataGridView は描画のたびにスクロールバーを隠すため、表示し直すと描画が終わらない。
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Sub
 
         For Each inputControl As Control In DirectCast(datagrid, DataGridView).Controls
 
@@ -419,6 +421,8 @@ Partial Public Class BenefitInputControl
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub Spr_ServiceListt_ScrollBar_Load(ByVal datagrid As DataGridView)
+        ' Mono の DataGridView は描画のたびにスクロールバーを隠すため、表示し直すと描画が終わらない。
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Sub
 
         For Each inputControl As Control In DirectCast(datagrid, DataGridView).Controls
 

@@ -336,6 +336,8 @@ Public Class BenefitPrintForm
     Private spr_ListVsBar As VScrollBar
 
     Public Sub Spr_HistoryList_ScrollBar_Load(ByVal datagrid As DataGridView)
+        ' Mono の DataGridView は描画のたびにスクロールバーを隠すため、表示し直すと描画が終わらない。
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Sub
         For Each ctrl As Control In datagrid.Controls
             If TypeOf ctrl Is VScrollBar Then
                 spr_ListVsBar = DirectCast(ctrl, VScrollBar)

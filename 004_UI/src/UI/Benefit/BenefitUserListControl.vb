@@ -1177,6 +1177,8 @@ Namespace UI.Benefit
         ''' スプレッドシート縦スクロールバー設定
         ''' </summary>
         Public Sub Spr_List_ScrollBar_Load(ByVal datagrid As DataGridView)
+            ' Mono の DataGridView は描画のたびにスクロールバーを隠すため、表示し直すと描画が終わらない。
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Sub
 
             ' The grid's own vertical scrollbar is found among its child controls and forced
             ' visible even when all rows fit.

@@ -459,7 +459,8 @@ Namespace UI.Benefit
             RemoveHandler spr_HistoryList_VsBar.VisibleChanged, AddressOf spr_HistoryList_VsBar_VisibleChanged
             '暫定処置 CHANGE END------------
 
-            If spr_HistoryList_VsBar.Visible = False Then
+            ' Mono の DataGridView は描画の度にスクロールバーの表示を決め直すので、再表示すると描画が止まらない（Mono では再表示しない）
+            If spr_HistoryList_VsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
                 '通常のスプレッドなら
                 Dim lineOffset As Integer = 2
                 ' When the grid hides its bar, it is put back inside the border. With a client

@@ -20,6 +20,15 @@ Partial Class InvoiceSevenSOUserListControl
     Friend WithEvents lbl_Teikyo As System.Windows.Forms.Label
     Public Sub New()
         MyBase.New()
+        observable = New UIObservable()
+        resultInvoiceSevenSO = True
+        tabBeforeDispMode = True
+        beforeSortColumn = "1"
+        beforeSortFlag = True
+        deletedList = New ArrayList
+        Me.PrintPreviewForm = New PrintPreviewForm()
+        commonInfo = New CommonInfo()
+        promotion = New CommonInfo()
 
         'Windows フォーム デザイナーで必要です。
         InitializeComponent()

@@ -257,7 +257,8 @@ Namespace UI.Benefit
             ' Whenever the grid hides the bar, it is placed back inside the right edge and shown
             ' again, so it stays visible. For a 400x300 client area and a 17 px bar, it goes to
             ' (382, 1) with size 17x298.
-            If spr_BeforeInvoiceSevenSOVsBar.Visible = False Then
+            ' Mono の DataGridView は描画の度にスクロールバーの表示を決め直すので、再表示すると描画が止まらない（Mono では再表示しない）
+            If spr_BeforeInvoiceSevenSOVsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
 
                 Dim gakusyo As Integer = 2
 
@@ -309,7 +310,8 @@ Namespace UI.Benefit
 
             ' Same rule as the before grid: a hidden bar is moved back inside the right edge and
             ' shown again.
-            If spr_AfterInvoiceSevenSOVsBar.Visible = False Then
+            ' Mono の DataGridView は描画の度にスクロールバーの表示を決め直すので、再表示すると描画が止まらない（Mono では再表示しない）
+            If spr_AfterInvoiceSevenSOVsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
 
                 Dim gakusyo As Integer = 2
 

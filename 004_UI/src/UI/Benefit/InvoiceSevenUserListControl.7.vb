@@ -338,7 +338,8 @@ Partial Public Class InvoiceSevenUserListControl
         RemoveHandler spr_BeforeInvoiceSevenVsBar.VisibleChanged _
                 , New EventHandler(AddressOf spr_BeforeInvoiceSeven_VsBar_VisibleChanged)
 
-        If Me.spr_BeforeInvoiceSevenVsBar.Visible = False Then
+        ' Mono の DataGridView は描画の度にスクロールバーの表示を決め直すので、再表示すると描画が止まらない（Mono では再表示しない）
+        If Me.spr_BeforeInvoiceSevenVsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
 
             Dim intVsBarWidth As Integer = 2
 
@@ -409,7 +410,8 @@ Partial Public Class InvoiceSevenUserListControl
         RemoveHandler spr_AfterInvoiceSevenVsBar.VisibleChanged _
                 , New EventHandler(AddressOf spr_AfterInvoiceSeven_VsBar_VisibleChanged)
 
-        If Me.spr_AfterInvoiceSevenVsBar.Visible = False Then
+        ' Mono の DataGridView は描画の度にスクロールバーの表示を決め直すので、再表示すると描画が止まらない（Mono では再表示しない）
+        If Me.spr_AfterInvoiceSevenVsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
             Dim intVsBarWidth As Integer = 2
 
             'スクロールが外されている場合（つまりスクロールしない場合）
