@@ -34,6 +34,19 @@ Namespace CustomControl
         ''' <summary>枠の色</summary>
         Public Property BorderColor As Color
 
+        ''' <summary>
+        ''' 項目の高さ。通常の描画では Windows と同じくフォントの高さで、設定値は使わない
+        ''' （Mono では設定値がフォントの高さより低いと一覧の文字が描かれない）。
+        ''' </summary>
+        Public Shadows Property ItemHeight As Integer
+            Get
+                Return MyBase.ItemHeight
+            End Get
+            Set(ByVal value As Integer)
+                If DrawMode <> DrawMode.Normal Then MyBase.ItemHeight = value
+            End Set
+        End Property
+
         ''' <summary>項目とコードを全て消す。</summary>
         Public Sub Clear()
             Items.Clear()

@@ -314,6 +314,8 @@ Public Class InvoiceSevenDetailReferenceForm2
 
         Dim Column As Integer
 
+        ' Mono の DataGridView は最後の表示列から右へ移ると現在のセルを無くす（そのままだと例外でプログラムが落ちる）
+        If spr_Kinkyu.CurrentCell Is Nothing Then Return
         Column = spr_Kinkyu.CurrentCell.ColumnIndex
 
         Select Case Column

@@ -436,7 +436,8 @@ Public Class InvoiceSevenHistoryForm
         RemoveHandler spr_HistoryList_VsBar.VisibleChanged, _
             AddressOf spr_HistoryList_VsBar_VisibleChanged
 
-        If spr_HistoryList_VsBar.Visible = False Then
+        ' Mono の DataGridView は描画の度にスクロールバーの表示を決め直すので、再表示すると描画が止まらない（Mono では再表示しない）
+        If spr_HistoryList_VsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
             ' Dock.Rightと関連のあるまちがった振る舞いの修正
             Dim SCROLLBAR_VC_WIDTH As Integer = 2
             ' Pins the bar inside the client area with a 1-pixel inset. For example, a client area
