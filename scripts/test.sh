@@ -14,7 +14,8 @@ runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2
 export CAREBILLING_CONNECTION="Server=127.0.0.1;Port=${DB_PORT:-3307};Database=$db;User ID=care;Password=care;CharacterSet=utf8mb4"
 export MONO_IOMAP=all
 log=$(mktemp)
-xvfb-run -a mono "$runner/xunit.console.exe" "$out/Tests.dll" -noshadow -parallel none "$@" 2>&1 | tee "$log"
+cp "$runner"/xunit.* "$out/"   # the runner beside the tests: Application.StartupPath then holds Report\
+timeout 1800 xvfb-run -a mono "$out/xunit.console.exe" "$out/Tests.dll" -noshadow -parallel none "$@" 2>&1 | tee "$log"
 sum=$(grep -E 'Total: [0-9]+' "$log" | tail -1)
 total=$(echo "$sum" | sed -E 's/.*Total: ([0-9]+).*/\1/'); failed=$(echo "$sum" | sed -E 's/.*Failed: ([0-9]+).*/\1/'); errors=$(echo "$sum" | sed -E 's/.*Errors: ([0-9]+).*/\1/'); skipped=$(echo "$sum" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
 [ -n "$sum" ] || { total=0; failed=1; errors=0; skipped=0; }

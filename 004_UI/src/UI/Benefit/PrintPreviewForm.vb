@@ -12,6 +12,25 @@ Namespace UI.Benefit
             MyBase.Show()
         End Sub
 
+        ''' <summary>表示前に閉じる指示が来た（印刷が表示より先に終わった）時は、表示した所で閉じる。</summary>
+        Private closeRequested As Boolean = False
+
+        Public Shadows Sub Close()
+            If Me.Visible Then
+                MyBase.Close()
+            Else
+                closeRequested = True
+            End If
+        End Sub
+
+        Protected Overrides Sub OnShown(ByVal e As EventArgs)
+            MyBase.OnShown(e)
+            If closeRequested Then
+                closeRequested = False
+                MyBase.Close()
+            End If
+        End Sub
+
         Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
             'Alt+F4で閉じられなくする
             Const WM_SYSKEYDOWN As Integer = &H104
