@@ -1,8 +1,8 @@
 -- carebilling: tables that the given SQL of 005_BusinessBenefitDAO and 006_BusinessSenderDAO names,
 -- with exactly the columns that SQL uses (MariaDB 10.11, InnoDB, utf8mb4).
--- Loaded by `bash scripts/db.sh reset` into a freshly created database, then db/parts/*.sql, then
--- db/seed.sql. Other parts add columns to these tables only with ALTER TABLE in their db/parts file.
--- Access's IIF(cond, a, b) (BenefitCreationInfoDAO.vb:164,166; ClaimYearDAO.vb:2450) is the stored function IIF at the end.
+-- Loaded by `bash scripts/db.sh reset` into a freshly created database, then
+-- db/seed.sql. The tables of the masters and ledgers follow, with columns they add by ALTER TABLE.
+-- Access's IIF(cond, a, b) (BenefitCreationInfoDAO.vb:164,166; ClaimYearDAO.vb:2450) is the stored function IIF below.
 SET NAMES utf8mb4;
 
 -- ===================================================================
@@ -263,3 +263,198 @@ CREATE FUNCTION IIF(cond INT, a VARCHAR(255), b VARCHAR(255))
   DETERMINISTIC NO SQL SQL SECURITY INVOKER
   RETURN IF(cond, a, b)//
 DELIMITER ;
+
+-- ===== control masters (001_BusinessControlMaster) =====
+-- 001 Business.ControlMaster: tables behind the masters of 001_BusinessControlMaster
+-- (CodeNameMaster, IdentificationNoMaster, DivisionPayLimitMaster, ExternalServiceKindPayLimitMaster,
+--  ServiceCodeSearchTypeMaster, ServiceUnitPriceMaster) and the plainest seed rows the program reads.
+SET NAMES utf8mb4;
+
+-- コード区分マスタ Code1Name (A区分) / Code2Name (B・C・D・S区分)
+-- Months are yyyyMM text; rows without a period run from '000000' to '999912'.
+CREATE TABLE T0COD01 (
+  DB_KBN_COD     VARCHAR(4)   NOT NULL,                  -- コード区分 (A014 ...)
+  DB_COD         VARCHAR(4)   NOT NULL,                  -- コード
+  DB_MEI_KNJ     VARCHAR(100) NOT NULL,                  -- 名称
+  DB_HYJ_JUN     INT          NOT NULL DEFAULT 0,        -- 表示順
+  DB_TKYSTA_YMM  VARCHAR(6)   NOT NULL DEFAULT '000000', -- 適用開始年月
+  DB_TKYEND_YMM  VARCHAR(6)   NOT NULL DEFAULT '999912', -- 適用終了年月
+  PRIMARY KEY (DB_KBN_COD, DB_COD, DB_TKYSTA_YMM)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+CREATE TABLE T0COD02 (
+  DB_KBN_COD     VARCHAR(4)   NOT NULL,
+  DB_COD         VARCHAR(4)   NOT NULL,
+  DB_MEI_KNJ     VARCHAR(100) NOT NULL,
+  DB_HYJ_JUN     INT          NOT NULL DEFAULT 0,
+  DB_TKYSTA_YMM  VARCHAR(6)   NOT NULL DEFAULT '000000',
+  DB_TKYEND_YMM  VARCHAR(6)   NOT NULL DEFAULT '999912',
+  PRIMARY KEY (DB_KBN_COD, DB_COD, DB_TKYSTA_YMM)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- 識別番号マスタ: 交換情報識別番号 -> 様式番号 per period. IdentificationNoMaster keys its cache by
+-- number + start month and by number + end month, so both pairs must be unique.
+CREATE TABLE T0KKN01 (
+  DB_KKNJHOSKB_BAN  VARCHAR(4) NOT NULL,  -- 交換情報識別番号
+  DB_YSK_BAN        VARCHAR(2) NOT NULL,  -- 様式番号
+  DB_TKYSTA_YMM     VARCHAR(6) NOT NULL,  -- 適用開始年月
+  DB_TKYEND_YMM     VARCHAR(6) NOT NULL,  -- 適用終了年月
+  PRIMARY KEY (DB_KKNJHOSKB_BAN, DB_TKYSTA_YMM),
+  UNIQUE KEY T0KKN01_END (DB_KKNJHOSKB_BAN, DB_TKYEND_YMM)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- 支給限度基準額マスタ (区分支給限度基準額, units per care state); the current period ends '99999999' (その後).
+CREATE TABLE T0SGK01 (
+  DB_YKGJTIKBN_COD  VARCHAR(2) NOT NULL,  -- 要介護状態区分コード
+  DB_TKYSTA_YMM     VARCHAR(6) NOT NULL,  -- 適用開始年月
+  DB_TKYEND_YMM     VARCHAR(8) NOT NULL,  -- 適用終了年月 ('99999999' = その後)
+  DB_SKYGND_SUU     INT        NOT NULL,  -- 支給限度基準額 (単位)
+  PRIMARY KEY (DB_YKGJTIKBN_COD, DB_TKYSTA_YMM)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- 域外利用支給限度基準額マスタ (limit units per service kind and care state)
+CREATE TABLE T0SGK02 (
+  DB_SVSSYU_COD     VARCHAR(2) NOT NULL,  -- サービス種類コード
+  DB_YKGJTIKBN_COD  VARCHAR(2) NOT NULL,  -- 要介護状態区分コード
+  DB_TKYSTA_YMM     VARCHAR(6) NOT NULL,
+  DB_TKYEND_YMM     VARCHAR(6) NOT NULL,
+  DB_SKYGND_SUU     INT        NOT NULL,  -- 限度単位数
+  PRIMARY KEY (DB_SVSSYU_COD, DB_YKGJTIKBN_COD, DB_TKYSTA_YMM)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- サービスコード検索要素マスタ: each element belongs to a parent element (type + code), e.g.
+-- C006 事業所・施設等区分 under C001 サービス種類 (parent code = kind), C007 訪問先区分 and
+-- C033 夜間帯区分 under C006 (parent code = kind + office type). Dates are yyyyMMdd.
+CREATE TABLE T0KNS01 (
+  DB_KNSYSO_COD     VARCHAR(4)   NOT NULL,  -- 検索要素区分
+  DB_COD            VARCHAR(4)   NOT NULL,  -- コード
+  DB_MEI_KNJ        VARCHAR(100) NOT NULL,  -- 名称
+  DB_OYAKNSYSO_COD  VARCHAR(4)   NOT NULL,  -- 親の検索要素区分
+  DB_OYA_COD        VARCHAR(10)  NOT NULL,  -- 親のコード
+  DB_TKYSTA_YMD     VARCHAR(8)   NOT NULL,
+  DB_TKYEND_YMD     VARCHAR(8)   NOT NULL,
+  DB_HYJ_JUN        INT          NOT NULL DEFAULT 0,
+  PRIMARY KEY (DB_KNSYSO_COD, DB_OYAKNSYSO_COD, DB_OYA_COD, DB_COD, DB_TKYSTA_YMD)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- サービス単位数単価マスタ: unit price per service kind and 地域区分, yen x 100 (1140 = 11.40円).
+-- Periods of one kind and area must not overlap (ServiceUnitPriceMaster keys a month's rows by kind + area).
+CREATE TABLE T0TNK01 (
+  DB_SVSSYU_COD   VARCHAR(2) NOT NULL,  -- サービス種類コード
+  DB_CHIKKBN_COD  VARCHAR(2) NOT NULL,  -- 地域区分コード (A011)
+  DB_TNI_TNK      INT        NOT NULL,  -- 単位数単価 (円 x 100)
+  DB_TKYSTA_YMM   VARCHAR(6) NOT NULL,
+  DB_TKYEND_YMM   VARCHAR(6) NOT NULL,
+  PRIMARY KEY (DB_SVSSYU_COD, DB_CHIKKBN_COD, DB_TKYSTA_YMM)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- ===== ledgers, service master (008_BusinessLedger) =====
+-- 008_BusinessLedger: ledger columns and tables read by Business.Ledger.* / Business.Master.*,
+-- and the plainest seed rows (login office 1234567890, five users, insurers 131011 and 131029).
+-- Loaded after db/schema.sql, which defines T2RYS01/03/04/05/08, T2JGY02, T0SKB01, T0CTR01,
+-- T1MST04 and T1MST05 with the columns the given SQL uses.
+SET NAMES utf8mb4;
+
+-- ---------------------------------------------------------------- columns added to given tables
+-- 利用者（資格情報）: 生年月日, 性別コード ('1' 男, '2' 女), 生活保護受給者フラグ ('1')
+ALTER TABLE T2RYS01
+  ADD COLUMN DB_BTH_YMD VARCHAR(8) NULL,
+  ADD COLUMN DB_SEX_COD VARCHAR(1) NULL,
+  ADD COLUMN DB_SHG_FLG VARCHAR(1) NULL;
+-- 利用者↔事業所（利用サービス）: 作成(届出)年月日, 契約年月日
+ALTER TABLE T2RYS05
+  ADD COLUMN DB_STR_YMD VARCHAR(8) NULL,
+  ADD COLUMN DB_KYK_YMD VARCHAR(8) NULL;
+-- 住所地特例: 居所地区分 ('1' 住所地特例)
+ALTER TABLE T2RYS08
+  ADD COLUMN DB_JSY_KBN VARCHAR(1) NULL;
+-- 事業所サービス: 特定事業所加算, 地域区分, 中山間地域等区分, 規模区分 ('2' 該当), 処遇改善加算 ('1' 届出あり)
+ALTER TABLE T2JGY02
+  ADD COLUMN DB_TKTJGS_KBN VARCHAR(2) NULL,
+  ADD COLUMN DB_CIK_KBN VARCHAR(2) NULL,
+  ADD COLUMN DB_CSK_KBN VARCHAR(2) NULL,
+  ADD COLUMN DB_KIB_KBN VARCHAR(2) NULL,
+  ADD COLUMN DB_SYG_FLG VARCHAR(1) NULL;
+-- サービス種類: 種類支給限度額の対象 ('1')
+ALTER TABLE T0CTR01
+  ADD COLUMN DB_SYULMT_FLG VARCHAR(1) NULL;
+-- サービスコード: 名称, 単位数, 単位数算定区分 ('01' 率, '08' 単位), 処遇改善加算率, 合成区分,
+-- 感染症特例の基本報酬対象外 (0 以外), 処遇改善加算サービス ('1')
+ALTER TABLE T1MST04
+  ADD COLUMN DB_SVSRYK_KNJ VARCHAR(100) NULL,
+  ADD COLUMN DB_TNI_SUU INT NULL,
+  ADD COLUMN DB_TNISKT_KBN VARCHAR(2) NULL,
+  ADD COLUMN DB_SYGRIT_SUU INT NULL,
+  ADD COLUMN DB_GSI_KBN VARCHAR(1) NULL,
+  ADD COLUMN DB_KNSTOK_KBN INT NULL,
+  ADD COLUMN DB_SYG_FLG VARCHAR(1) NULL;
+-- 総合事業サービスコード: 単位数, 算定回数上限
+ALTER TABLE T1MST05
+  ADD COLUMN DB_TNI_SUU INT NULL,
+  ADD COLUMN DB_SGN_SUU INT NULL;
+
+-- ---------------------------------------------------------------- new tables
+-- 事業所
+CREATE TABLE T2JGY01 (
+  DB_JGS_BAN        VARCHAR(10)  NOT NULL,
+  DB_JGS_KNJ        VARCHAR(100) NULL,      -- 事業所名
+  DB_KYTSVPMAK_KBN  VARCHAR(2)   NULL,      -- 事業所種別（居宅サービス計画作成区分）
+  PRIMARY KEY (DB_JGS_BAN)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- 介護支援専門員（所属事業所ごと）
+CREATE TABLE T2JGY03 (
+  DB_JGS_BAN  VARCHAR(10)  NOT NULL,
+  DB_CCM_BAN  VARCHAR(8)   NOT NULL,
+  DB_CCM_KNJ  VARCHAR(100) NULL,
+  PRIMARY KEY (DB_JGS_BAN, DB_CCM_BAN)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- 利用者公費
+CREATE TABLE T2RYS06 (
+  DB_SEQ_BAN     INT        NOT NULL,
+  DB_HBT_BAN     VARCHAR(2) NOT NULL,       -- 法別番号
+  DB_FTS_BAN     VARCHAR(8) NULL,           -- 負担者番号
+  DB_JKS_BAN     VARCHAR(7) NULL,           -- 受給者番号
+  DB_KYF_PER     INT        NULL,           -- 給付率
+  DB_HNFTN_GAK   INT        NULL,           -- 本人負担額
+  DB_TKYSTA_YMD  VARCHAR(8) NULL,
+  DB_TKYEND_YMD  VARCHAR(8) NULL
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- 保険者（6 桁）
+CREATE TABLE T1HKN01 (
+  DB_PWI_BAN     VARCHAR(6)   NOT NULL,
+  DB_PWI_KNJ     VARCHAR(100) NULL,
+  DB_TKYSTA_YMM  VARCHAR(6)   NOT NULL,
+  DB_TKYEND_YMM  VARCHAR(6)   NOT NULL
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- 保険者の支給限度額: サービス種類 '' は区分支給限度基準額、それ以外は種類支給限度基準額
+CREATE TABLE T1HKN02 (
+  DB_PWI_BAN        VARCHAR(6) NOT NULL,
+  DB_SVSSYU_COD     VARCHAR(2) NOT NULL DEFAULT '',
+  DB_YKGJTIKBN_COD  VARCHAR(2) NOT NULL,
+  DB_LMT_TNI        BIGINT     NOT NULL,
+  DB_TKYSTA_YMM     VARCHAR(6) NOT NULL,
+  DB_TKYEND_YMM     VARCHAR(6) NOT NULL
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- 居宅介護支援・介護予防支援のサービスコード検索条件: コードの全条件が画面の条件と一致すれば選ぶ
+CREATE TABLE T1MST06 (
+  DB_SVSSYU_COD  VARCHAR(2)  NOT NULL,
+  DB_SVSKMK_COD  VARCHAR(4)  NOT NULL,
+  DB_JKN_KMK     VARCHAR(40) NOT NULL,      -- 条件項目（CareSupportSearchCondition の項目名）
+  DB_JKN_VAL     VARCHAR(10) NOT NULL       -- 条件値
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- 総合事業（AF）の保険者別地域単価: 給与区分 '70' は国の地域単価を使う
+CREATE TABLE T1TNK01 (
+  DB_PWI_BAN     VARCHAR(6) NOT NULL,
+  DB_SVSSYU_COD  VARCHAR(2) NOT NULL,
+  DB_CIK_KBN     VARCHAR(2) NOT NULL,
+  DB_KYKSYB_COD  VARCHAR(2) NULL,
+  DB_TNI_TNK     INT        NULL,           -- 単位単価 ×100
+  DB_TKYSTA_YMD  VARCHAR(8) NOT NULL,
+  DB_TKYEND_YMD  VARCHAR(8) NOT NULL
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;

@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Private MariaDB for the program and its tests: 127.0.0.1:${DB_PORT:-3307}, data in .run/mariadb.
 #   bash scripts/db.sh start | stop | reset [database] | ensure [database]
-# reset: (re)creates the database from db/schema.sql, db/parts/*.sql and db/seed.sql.
+# reset: (re)creates the database from db/schema.sql and db/seed.sql.
 # ensure: creates and seeds it only when it does not exist yet.
 set -e
 top=$(cd "$(dirname "$0")/.." && pwd)
@@ -25,7 +25,7 @@ start() {
 load() {
   local db=$1
   cli -e "DROP DATABASE IF EXISTS \`$db\`; CREATE DATABASE \`$db\` CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci;"
-  for f in "$top/db/schema.sql" "$top"/db/parts/*.sql "$top/db/seed.sql"; do
+  for f in "$top/db/schema.sql" "$top/db/seed.sql"; do
     [ -f "$f" ] && cli --default-character-set=utf8mb4 "$db" < "$f"
   done
   return 0
