@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Linq
 Imports System.Reflection
 Imports Business.Benefit.TO
@@ -190,6 +191,36 @@ Public Class InvoiceSevenSOTests
     End Sub
 
     <Fact>
+    Public Sub PrintWritesTheSelectedForm()
+        CreateFor("202412", "0000000003")
+        Dim printed As String() = PrintFiles(Sub() ClickTool(8))   ' 印刷（プレビュー）
+        Assert.Empty(answers.Codes)
+        Assert.Single(printed)
+        For Each text As String In {"様式第七の三", "出力: プレビュー 1部", "被保険者番号: 0000000003", "氏名: 鈴木 一郎",
+                                    "要介護状態区分: 要支援２", "AF1111" & vbTab & "442" & vbTab & "1" & vbTab & "442", "442" & vbTab & "10.00" & vbTab & "4,420"}
+            Assert.Contains(text, printed(0))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub BatchPrintWritesEveryListedForm()
+        OpenMonth("202502")
+        FixCodes(0)
+        BeforeRow("0000000003").Cells(0).Value = True
+        BeforeRow("0000000004").Cells(0).Value = True
+        Handler("btn_Commit_Click")
+        answers.[On](Of UI.Invoice.InvoiceSevenSOSumPrintForm)(Sub(dialog) Invoke(dialog, "btn_Print_Select_Click", Nothing, EventArgs.Empty))
+        Dim printed As String() = PrintFiles(Sub() ClickTool(10))   ' 一括印刷 → 印刷 → IKI023
+        Assert.Equal(New String() {"IKI023"}, answers.Codes.ToArray())
+        Assert.Equal(2, printed.Length)
+        Assert.All(printed, Sub(text) Assert.Contains("出力: 印刷 1部", text))
+        Assert.All(printed, Sub(text) Assert.Contains("442" & vbTab & "10.00" & vbTab & "4,420", text))
+        Assert.Single(printed, Function(text) text.Contains("氏名: 鈴木 一郎") AndAlso text.Contains("被保険者番号: 0000000003"))
+        ' 住所地特例の利用者は住所地特例対象者の明細に施設所在保険者番号
+        Assert.Single(printed, Function(text) text.Contains("氏名: 高橋 よし子") AndAlso text.Contains("[明細（住所地特例対象者）]") AndAlso text.Contains(vbTab & "131011" & vbTab))
+    End Sub
+
+    <Fact>
     Public Sub CreatingWithNoUserCheckedShowsItsMessageAndWritesNothing()
         OpenMonth("202611")
         FixCodes(0)
@@ -254,6 +285,21 @@ Public Class InvoiceSevenSOTests
         Dim result As DataGridView = Grid("spr_AfterInvoiceSevenSO")
         result.Rows(0).Selected = True
     End Sub
+
+    ''' <summary>印刷の出力先を新しいフォルダにして action を行い、出力されたファイルの内容を返す。</summary>
+    Private Shared Function PrintFiles(ByVal action As Action) As String()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "soprint-" & Guid.NewGuid().ToString("N"))
+        Dim before As String = Environment.GetEnvironmentVariable("CAREBILLING_PRINT")
+        Environment.SetEnvironmentVariable("CAREBILLING_PRINT", folder)
+        Try
+            action()
+            If Not Directory.Exists(folder) Then Return New String() {}
+            Return Directory.GetFiles(folder).Select(Function(f) File.ReadAllText(f)).ToArray()
+        Finally
+            Environment.SetEnvironmentVariable("CAREBILLING_PRINT", before)
+            If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        End Try
+    End Function
 
     Private Sub ClickTool(ByVal index As Integer)
         Dim bar As ToolBar = Ctl(Of ToolBar)("tlb_Menu")
