@@ -196,7 +196,7 @@ Public Class InvoiceSevenSOTests
         Dim printed As String() = PrintFiles(Sub() ClickTool(8))   ' 印刷（プレビュー）
         Assert.Empty(answers.Codes)
         Assert.Single(printed)
-        For Each text As String In {"様式第七の三", "出力: プレビュー 1部", "被保険者番号: 0000000003", "氏名: 鈴木 一郎",
+        For Each text As String In {"様式第七の三", "出力: プレビュー 1部", "サービス提供年月: 令和06年12月", "被保険者番号: 0000000003", "氏名: 鈴木 一郎",
                                     "要介護状態区分: 要支援２", "AF1111" & vbTab & "442" & vbTab & "1" & vbTab & "442", "442" & vbTab & "10.00" & vbTab & "4,420"}
             Assert.Contains(text, printed(0))
         Next
@@ -214,6 +214,7 @@ Public Class InvoiceSevenSOTests
         Assert.Equal(New String() {"IKI023"}, answers.Codes.ToArray())
         Assert.Equal(2, printed.Length)
         Assert.All(printed, Sub(text) Assert.Contains("出力: 印刷 1部", text))
+        Assert.All(printed, Sub(text) Assert.Contains("サービス提供年月: 令和07年02月", text))
         Assert.All(printed, Sub(text) Assert.Contains("442" & vbTab & "10.00" & vbTab & "4,420", text))
         Assert.Single(printed, Function(text) text.Contains("氏名: 鈴木 一郎") AndAlso text.Contains("被保険者番号: 0000000003"))
         ' 住所地特例の利用者は住所地特例対象者の明細に施設所在保険者番号
