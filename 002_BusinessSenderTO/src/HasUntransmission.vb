@@ -7,20 +7,6 @@ Public Class HasUntransmission
     Private styleNo As String = String.Empty        '様式番号
 
     ''' <summary>
-    ''' サービス提供年月を返す
-    ''' </summary>
-    Public Function GetServiceMonth() As String
-        Return serviceMonth
-    End Function
-
-    ''' <summary>
-    ''' 様式番号を返す
-    ''' </summary>
-    Public Function GetStyleNo() As String
-        Return styleNo
-    End Function
-
-    ''' <summary>
     ''' サービス提供年月を設定する
     ''' </summary>
     Public Sub SetServiceMonth(ByVal serviceMonth As String)

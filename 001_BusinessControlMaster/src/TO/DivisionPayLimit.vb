@@ -21,34 +21,6 @@ Namespace [TO]
             Me.limitUnitage = limitUnitage
         End Sub
 
-        ''' <summary>
-        ''' 要介護状態区分コードを取得します。
-        ''' </summary>
-        Public Function GetCareStateCode() As String
-            Return careStateCode
-        End Function
-
-        ''' <summary>
-        ''' 適用開始年月を取得します。
-        ''' </summary>
-        Public Function GetStartMonth() As String
-            Return startMonth
-        End Function
-
-        ''' <summary>
-        ''' 適用終了年月を取得します。
-        ''' </summary>
-        Public Function GetEndMonth() As String
-            Return endMonth
-        End Function
-
-        ''' <summary>
-        ''' 区分支給限度基準額（単位）を取得します。
-        ''' </summary>
-        Public Function GetLimitUnitage() As Integer
-            Return limitUnitage
-        End Function
-
     End Class
 
 End Namespace

@@ -46,30 +46,15 @@ Namespace Business.Invoice.TO
             unitPrice = value
         End Sub
 
-        ''' <summary>サービス実日数の取得</summary>
-        Public Function GetServiceDays() As Short
-            Return serviceDays
-        End Function
-
         ''' <summary>サービス実日数のセット</summary>
         Public Sub SetServiceDays(ByVal value As Short)
             serviceDays = value
         End Sub
 
-        ''' <summary>期間等時間数上限管理 管理値の取得</summary>
-        Public Function GetUnitsLimitAmountManagement() As Long
-            Return unitsLimitAmountManagement
-        End Function
-
         ''' <summary>期間等時間数上限管理 管理値のセット</summary>
         Public Sub SetUnitsLimitAmountManagement(ByVal value As Long)
             unitsLimitAmountManagement = value
         End Sub
-
-        ''' <summary>期間等時間数上限管理 未管理値の取得</summary>
-        Public Function GetUnitsLimitAmountManagementOff() As Long
-            Return unitsLimitAmountManagementOff
-        End Function
 
         ''' <summary>期間等時間数上限管理 未管理値のセット</summary>
         Public Sub SetUnitsLimitAmountManagementOff(ByVal value As Long)
@@ -86,40 +71,20 @@ Namespace Business.Invoice.TO
             insuranceAmountClaimed = value
         End Sub
 
-        ''' <summary>保険利用者負担額の取得</summary>
-        Public Function GetInsuranceUserWeightedAmount() As Long
-            Return insuranceUserWeightedAmount
-        End Function
-
         ''' <summary>保険利用者負担額のセット</summary>
         Public Sub SetInsuranceUserWeightedAmount(ByVal value As Long)
             insuranceUserWeightedAmount = value
         End Sub
-
-        ''' <summary>保険分出来高 単位数の取得</summary>
-        Public Function GetInsuranceTradingVolumeUnitPrice() As Long
-            Return insuranceTradingVolumeUnitPrice
-        End Function
 
         ''' <summary>保険分出来高 単位数のセット</summary>
         Public Sub SetInsuranceTradingVolumeUnitPrice(ByVal value As Long)
             insuranceTradingVolumeUnitPrice = value
         End Sub
 
-        ''' <summary>保険分出来高 請求額の取得</summary>
-        Public Function GetInsuranceTradingVolumeAmountClaimed() As Long
-            Return insuranceTradingVolumeAmountClaimed
-        End Function
-
         ''' <summary>保険分出来高 請求額のセット</summary>
         Public Sub SetInsuranceTradingVolumeAmountClaimed(ByVal value As Long)
             insuranceTradingVolumeAmountClaimed = value
         End Sub
-
-        ''' <summary>保険分出来高 利用者負担額の取得</summary>
-        Public Function GetInsuranceTradingVolumeUserWeightedAmount() As Long
-            Return insuranceTradingVolumeUserWeightedAmount
-        End Function
 
         ''' <summary>保険分出来高 利用者負担額のセット</summary>
         Public Sub SetInsuranceTradingVolumeUserWeightedAmount(ByVal value As Long)
@@ -156,11 +121,6 @@ Namespace Business.Invoice.TO
             publicExpenseAmountClaimed(index) = value
         End Sub
 
-        ''' <summary>公費 上限給付率の取得（公費欄番号 1～3）</summary>
-        Public Function GetPublicExpenseLimitBenefitRate(ByVal index As Integer) As Long
-            Return publicExpenseLimitBenefitRate(index)
-        End Function
-
         ''' <summary>公費 上限給付率のセット（公費欄番号 1～3）</summary>
         Public Sub SetPublicExpenseLimitBenefitRate(ByVal value As Long, ByVal index As Integer)
             publicExpenseLimitBenefitRate(index) = value
@@ -176,50 +136,25 @@ Namespace Business.Invoice.TO
             publicExpenseUserWeightedAmount(index) = value
         End Sub
 
-        ''' <summary>公費分出来高 単位数の取得（公費欄番号 1～3）</summary>
-        Public Function GetPublicExpenseTradingVolumeUnitPrice(ByVal index As Integer) As Long
-            Return publicExpenseTradingVolumeUnitPrice(index)
-        End Function
-
         ''' <summary>公費分出来高 単位数のセット（公費欄番号 1～3）</summary>
         Public Sub SetPublicExpenseTradingVolumeUnitPrice(ByVal value As Long, ByVal index As Integer)
             publicExpenseTradingVolumeUnitPrice(index) = value
         End Sub
-
-        ''' <summary>公費分出来高 請求額の取得（公費欄番号 1～3）</summary>
-        Public Function GetPublicExpenseTradingVolumeAmountClaimed(ByVal index As Integer) As Long
-            Return publicExpenseTradingVolumeAmountClaimed(index)
-        End Function
 
         ''' <summary>公費分出来高 請求額のセット（公費欄番号 1～3）</summary>
         Public Sub SetPublicExpenseTradingVolumeAmountClaimed(ByVal value As Long, ByVal index As Integer)
             publicExpenseTradingVolumeAmountClaimed(index) = value
         End Sub
 
-        ''' <summary>公費分出来高 本人負担額の取得（公費欄番号 1～3）</summary>
-        Public Function GetPublicExpenseTradingVolumeUserWeightedAmount(ByVal index As Integer) As Long
-            Return publicExpenseTradingVolumeUserWeightedAmount(index)
-        End Function
-
         ''' <summary>公費分出来高 本人負担額のセット（公費欄番号 1～3）</summary>
         Public Sub SetPublicExpenseTradingVolumeUserWeightedAmount(ByVal value As Long, ByVal index As Integer)
             publicExpenseTradingVolumeUserWeightedAmount(index) = value
         End Sub
 
-        ''' <summary>公費 期間等時間数上限管理 管理値の取得（公費欄番号 1～3）</summary>
-        Public Function GetPublicExpenseUnitsLimitAmountManagement(ByVal index As Integer) As Long
-            Return publicExpenseUnitsLimitAmountManagement(index)
-        End Function
-
         ''' <summary>公費 期間等時間数上限管理 管理値のセット（公費欄番号 1～3）</summary>
         Public Sub SetPublicExpenseUnitsLimitAmountManagement(ByVal value As Long, ByVal index As Integer)
             publicExpenseUnitsLimitAmountManagement(index) = value
         End Sub
-
-        ''' <summary>公費 期間等時間数上限管理 未管理値の取得（公費欄番号 1～3）</summary>
-        Public Function GetPublicExpenseUnitsLimitAmountManagementOff(ByVal index As Integer) As Long
-            Return publicExpenseUnitsLimitAmountManagementOff(index)
-        End Function
 
         ''' <summary>公費 期間等時間数上限管理 未管理値のセット（公費欄番号 1～3）</summary>
         Public Sub SetPublicExpenseUnitsLimitAmountManagementOff(ByVal value As Long, ByVal index As Integer)
