@@ -10,7 +10,7 @@ dotnet build CareBilling.slnx -v q -nologo 2>&1 | grep -E ' error |Build succeed
 dotnet build tests/Tests.vbproj -v q -nologo 2>&1 | grep -E ' error |Build succeeded' | sort -u | tail -40
 out=tests/bin${BUILDTAG:+-$BUILDTAG}/Debug/net48
 [ -f "$out/Tests.dll" ] || { echo "0 passed, 1 failed"; exit 1; }
-runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48 2>/dev/null | head -1)
+runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48 /opt/nuget/packages/xunit.runner.console/2.9.3/tools/net48 2>/dev/null | head -1)
 export CAREBILLING_CONNECTION="Server=127.0.0.1;Port=${DB_PORT:-3307};Database=$db;User ID=care;Password=care;CharacterSet=utf8mb4"
 export MONO_IOMAP=all
 log=$(mktemp)
