@@ -3,36 +3,12 @@ Imports System.Data.OleDb
 Namespace Business.Ledger
 
     ''' <summary>
-    ''' 台帳・マスタの読み込み共通処理（このプロジェクト内のみ）。
+    ''' 台帳・マスタの読み込み共通処理（このプロジェクト内のみ。接続と例外は Business.BusinessDataAccess）。
     ''' </summary>
     Friend NotInheritable Class LedgerDB
 
         Private Sub New()
         End Sub
-
-        ''' <summary>
-        ''' 接続を開いて処理を行い、必ず閉じる。DAO 例外・業務例外はそのまま、
-        ''' その他の例外はログを出力して EKB001 の業務例外にする。該当なし例外も EKB001 で包む。
-        ''' </summary>
-        ''' <param name="key">ログに出す検索キー</param>
-        ''' <param name="body">接続を受け取る処理</param>
-        Friend Shared Function Run(Of T)(ByVal key As String, ByVal body As Func(Of IDbConnection, T)) As T
-            Dim conn As IDbConnection = Global.DAO.ConnectionFactory.GetOpenConnection()
-            Try
-                Return body(conn)
-            Catch ex As Global.DAO.EntityNotFoundException
-                Throw New BusinessException(Global.Util.Resource.UIMessageResource.GetInstance().GetUIMessage("EKB001").GetMessage(), ex)
-            Catch ex As Global.DAO.DAOException
-                Throw
-            Catch ex As BusinessException
-                Throw
-            Catch ex As Exception
-                Global.Util.Logger.LogUtil.WriteLog(ex, key)
-                Throw New BusinessException(Global.Util.Resource.UIMessageResource.GetInstance().GetUIMessage("EKB001").GetMessage(), ex)
-            Finally
-                If conn IsNot Nothing Then conn.Close()
-            End Try
-        End Function
 
         ''' <summary>
         ''' SELECT 文を実行し、行ごとに処理を呼ぶ。パラメータは "?" の順に渡す。

@@ -22,8 +22,7 @@ Namespace Business.Master
         ''' <summary>提供年月に有効なサービス種類（無ければ Nothing）</summary>
         Public Function GetServiceKind(ByVal serviceKindCode As String, ByVal yyyymm As String) As ServiceKind
             Dim month As String = Left(yyyymm, 6)
-            Return LedgerDB.Run("サービス種類:" & serviceKindCode,
-                Function(conn)
+            Return BusinessDataAccess.Read(Function(conn)
                     Dim result As ServiceKind = Nothing
                     LedgerDB.Read(conn, "SELECT DB_SVSSYU_COD, DB_SVSSYUKBN_COD, DB_SVSSYURYK_KNJ, DB_SYULMT_FLG FROM T0CTR01 " &
                                         "WHERE DB_SVSSYU_COD = ? AND DB_TKYSTA_YMM <= ? AND DB_TKYEND_YMM >= ? ORDER BY DB_KKNJHOSKB_BAN ",
@@ -35,7 +34,7 @@ Namespace Business.Master
                                   End Sub,
                                   New OleDbParameter("DB_SVSSYU_COD", serviceKindCode), New OleDbParameter("DB_TKYSTA_YMM", month), New OleDbParameter("DB_TKYEND_YMM", month))
                     Return result
-                End Function)
+                End Function, "サービス種類:" & serviceKindCode)
         End Function
 
     End Class

@@ -74,14 +74,13 @@ Namespace Business.Master
 
         ''' <summary>感染症特例で基本報酬の合計から除くサービスなら 0 以外（マスタに無いコードは 0）</summary>
         Public Function GetKaigoKansenTokureiService(ByVal serviceKindCode As String, ByVal serviceItemCode As String) As Integer
-            Return LedgerDB.Run("サービスコード:" & serviceKindCode & serviceItemCode,
-                Function(conn)
+            Return BusinessDataAccess.Read(Function(conn)
                     Dim result As Integer = 0
                     LedgerDB.Read(conn, "SELECT MAX(DB_KNSTOK_KBN) AS KNSTOK FROM T1MST04 WHERE DB_SVSSYU_COD = ? AND DB_SVSKMK_COD = ? ",
                                   Sub(dr) result = Global.DAO.DBUtil.ToInt(dr("KNSTOK")),
                                   New OleDbParameter("DB_SVSSYU_COD", serviceKindCode), New OleDbParameter("DB_SVSKMK_COD", serviceItemCode))
                     Return result
-                End Function)
+                End Function, "サービスコード:" & serviceKindCode & serviceItemCode)
         End Function
 
         ''' <summary>
@@ -89,8 +88,7 @@ Namespace Business.Master
         ''' </summary>
         Public Function GetEnterpriseService(ByVal serviceKindCode As String, ByVal serviceItemCode As String, ByVal yyyymm As String, ByVal insuranceNo As String) As EnterpriseService
             Dim insuranceCode As String = If(insuranceNo IsNot Nothing AndAlso insuranceNo.Length = 8, insuranceNo.Substring(2), insuranceNo)
-            Return LedgerDB.Run("総合事業サービスコード:" & serviceKindCode & serviceItemCode & " 保険者番号:" & insuranceCode,
-                Function(conn)
+            Return BusinessDataAccess.Read(Function(conn)
                     Dim result As EnterpriseService = Nothing
                     LedgerDB.Read(conn, "SELECT DB_SVSRYK_KNJ, DB_TNI_SUU, DB_SGN_SUU, DB_YKG1JKY_KBN, DB_YKG2JKY_KBN, DB_YKG3JKY_KBN, DB_YKG4JKY_KBN, DB_YKG5JKY_KBN " &
                                         "FROM T1MST05 WHERE DB_PWI_BAN = ? AND DB_SVSSYU_COD = ? AND DB_SVSKMK_COD = ? AND DB_TKYSTA_YMD <= ? AND DB_TKYEND_YMD >= ? ",
@@ -107,7 +105,7 @@ Namespace Business.Master
                                   New OleDbParameter("DB_SVSKMK_COD", serviceItemCode),
                                   New OleDbParameter("DB_TKYSTA_YMD", FirstDay(yyyymm)), New OleDbParameter("DB_TKYEND_YMD", FirstDay(yyyymm)))
                     Return result
-                End Function)
+                End Function, "総合事業サービスコード:" & serviceKindCode & serviceItemCode & " 保険者番号:" & insuranceCode)
         End Function
 
         ''' <summary>
@@ -119,8 +117,7 @@ Namespace Business.Master
             If String.IsNullOrEmpty(insuranceCode) OrElse insuranceCode.Equals("000000") Then
                 insuranceCode = If(insuranceNo.Length = 8, insuranceNo.Substring(2), insuranceNo)
             End If
-            Return LedgerDB.Run("地域単価 保険者番号:" & insuranceCode,
-                Function(conn)
+            Return BusinessDataAccess.Read(Function(conn)
                     Dim result As AreaPriceMaster = Nothing
                     LedgerDB.Read(conn, "SELECT DB_KYKSYB_COD, DB_TNI_TNK FROM T1TNK01 WHERE DB_PWI_BAN = ? AND DB_SVSSYU_COD = ? AND DB_CIK_KBN = ? " &
                                         "AND DB_TKYSTA_YMD <= ? AND DB_TKYEND_YMD >= ? ",
@@ -129,7 +126,7 @@ Namespace Business.Master
                                   New OleDbParameter("DB_CIK_KBN", areaType),
                                   New OleDbParameter("DB_TKYSTA_YMD", FirstDay(serviceDate)), New OleDbParameter("DB_TKYEND_YMD", FirstDay(serviceDate)))
                     Return result
-                End Function)
+                End Function, "地域単価 保険者番号:" & insuranceCode)
         End Function
 
         ''' <summary>年月（または日付）の1日 yyyymmdd</summary>
@@ -144,8 +141,7 @@ Namespace Business.Master
         Private Function FindCareSupportServices(ByVal serviceKindCode As String, ByVal serviceMonth As String, ByVal values As Hashtable) As IList
             Dim services As New List(Of CareService)
             Dim matched As New Dictionary(Of CareService, Boolean)
-            LedgerDB.Run("検索条件 サービス種類:" & serviceKindCode & " 提供年月:" & serviceMonth,
-                Function(conn)
+            BusinessDataAccess.Read(Function(conn)
                     LedgerDB.Read(conn, "SELECT " & CareServiceColumns & ", JKN.DB_JKN_KMK, JKN.DB_JKN_VAL " &
                                         "FROM T1MST04 AS MST INNER JOIN T1MST06 AS JKN ON (JKN.DB_SVSSYU_COD = MST.DB_SVSSYU_COD AND JKN.DB_SVSKMK_COD = MST.DB_SVSKMK_COD) " &
                                         "WHERE MST.DB_SVSSYU_COD = ? AND MST.DB_TKYSTA_YMD <= ? AND MST.DB_TKYEND_YMD >= ? " &
@@ -170,7 +166,7 @@ Namespace Business.Master
                                   New OleDbParameter("MST.DB_SVSSYU_COD", serviceKindCode),
                                   New OleDbParameter("MST.DB_TKYSTA_YMD", FirstDay(serviceMonth)), New OleDbParameter("MST.DB_TKYEND_YMD", FirstDay(serviceMonth)))
                     Return True
-                End Function)
+                End Function, "検索条件 サービス種類:" & serviceKindCode & " 提供年月:" & serviceMonth)
             Dim result As IList = New ArrayList
             For Each service As CareService In services
                 If matched(service) Then result.Add(service)
@@ -179,12 +175,11 @@ Namespace Business.Master
         End Function
 
         Private Function FindCareServices(ByVal key As String, ByVal sql As String, ByVal ParamArray parameters() As OleDbParameter) As IList
-            Return LedgerDB.Run(key,
-                Function(conn)
+            Return BusinessDataAccess.Read(Function(conn)
                     Dim result As IList = New ArrayList
                     LedgerDB.Read(conn, sql, Sub(dr) result.Add(AssembleCareService(dr)), parameters)
                     Return result
-                End Function)
+                End Function, key)
         End Function
 
         Private Shared Function AssembleCareService(ByVal dr As IDataReader) As CareService

@@ -416,6 +416,9 @@ Public Class InvoiceSevenHistoryForm
 #Region "スクロールバー修正"
     Private spr_HistoryList_VsBar As VScrollBar
     Private Sub spr_HistoryList_ScrollBar_Load(ByVal datagrid As DataGridView)
+        ' Mono の DataGridView は描画のたびにスクロールバーを隠すため、表示し直すと描画が終わらない。
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Sub
+
         For Each c As Control In datagrid.Controls
             If TypeOf c Is VScrollBar Then
                 spr_HistoryList_VsBar = DirectCast(c, VScrollBar)
@@ -436,8 +439,7 @@ Public Class InvoiceSevenHistoryForm
         RemoveHandler spr_HistoryList_VsBar.VisibleChanged, _
             AddressOf spr_HistoryList_VsBar_VisibleChanged
 
-        ' Mono の DataGridView は描画の度にスクロールバーの表示を決め直すので、再表示すると描画が止まらない（Mono では再表示しない）
-        If spr_HistoryList_VsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
+        If spr_HistoryList_VsBar.Visible = False Then
             ' Dock.Rightと関連のあるまちがった振る舞いの修正
             Dim SCROLLBAR_VC_WIDTH As Integer = 2
             ' Pins the bar inside the client area with a 1-pixel inset. For example, a client area

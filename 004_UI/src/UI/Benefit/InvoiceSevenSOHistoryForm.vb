@@ -433,6 +433,9 @@ Namespace UI.Benefit
         ''' <param name="datagrid"></param>
         ''' <remarks></remarks>
         Private Sub spr_HistoryList_ScrollBar_Load(ByVal datagrid As DataGridView)
+            ' Mono の DataGridView は描画のたびにスクロールバーを隠すため、表示し直すと描画が終わらない。
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Sub
+
 
             For Each cntl As Control In datagrid.Controls
                 If TypeOf cntl Is VScrollBar Then
@@ -459,8 +462,7 @@ Namespace UI.Benefit
             RemoveHandler spr_HistoryList_VsBar.VisibleChanged, AddressOf spr_HistoryList_VsBar_VisibleChanged
             '暫定処置 CHANGE END------------
 
-            ' Mono の DataGridView は描画の度にスクロールバーの表示を決め直すので、再表示すると描画が止まらない（Mono では再表示しない）
-            If spr_HistoryList_VsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
+            If spr_HistoryList_VsBar.Visible = False Then
                 '通常のスプレッドなら
                 Dim lineOffset As Integer = 2
                 ' When the grid hides its bar, it is put back inside the border. With a client

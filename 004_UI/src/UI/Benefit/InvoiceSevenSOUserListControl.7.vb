@@ -227,6 +227,9 @@ Namespace UI.Benefit
 #Region "スプレッドスクロールバー"
 
         Private Sub spr_BeforeInvoiceSevenSO_ScrollBar_Load(ByVal datagrid As DataGridView)
+            ' Mono の DataGridView は描画のたびにスクロールバーを隠すため、表示し直すと描画が終わらない。
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Sub
+
 
             'スクロールバーの設定
 
@@ -257,8 +260,7 @@ Namespace UI.Benefit
             ' Whenever the grid hides the bar, it is placed back inside the right edge and shown
             ' again, so it stays visible. For a 400x300 client area and a 17 px bar, it goes to
             ' (382, 1) with size 17x298.
-            ' Mono の DataGridView は描画の度にスクロールバーの表示を決め直すので、再表示すると描画が止まらない（Mono では再表示しない）
-            If spr_BeforeInvoiceSevenSOVsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
+            If spr_BeforeInvoiceSevenSOVsBar.Visible = False Then
 
                 Dim gakusyo As Integer = 2
 
@@ -275,6 +277,9 @@ Namespace UI.Benefit
         End Sub
 
         Private Sub spr_AfterInvoiceSevenSO_ScrollBar_Load(ByVal datagrid As DataGridView)
+            ' Mono の DataGridView は描画のたびにスクロールバーを隠すため、表示し直すと描画が終わらない。
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Sub
+
 
             'スクロールバーの設定
 
@@ -310,8 +315,7 @@ Namespace UI.Benefit
 
             ' Same rule as the before grid: a hidden bar is moved back inside the right edge and
             ' shown again.
-            ' Mono の DataGridView は描画の度にスクロールバーの表示を決め直すので、再表示すると描画が止まらない（Mono では再表示しない）
-            If spr_AfterInvoiceSevenSOVsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
+            If spr_AfterInvoiceSevenSOVsBar.Visible = False Then
 
                 Dim gakusyo As Integer = 2
 

@@ -298,6 +298,9 @@ Partial Public Class InvoiceSevenUserListControl
     ''' <param name="datagrid"></param>
     ''' <remarks></remarks>
     Private Sub spr_BeforeInvoiceSeven_ScrollBar_Load(ByVal datagrid As DataGridView)
+        ' Mono の DataGridView は描画のたびにスクロールバーを隠すため、表示し直すと描画が終わらない。
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Sub
+
 
         ' The grid's own vertical scroll bar is found among its child controls. Only the first one
         ' found is used.
@@ -338,8 +341,7 @@ Partial Public Class InvoiceSevenUserListControl
         RemoveHandler spr_BeforeInvoiceSevenVsBar.VisibleChanged _
                 , New EventHandler(AddressOf spr_BeforeInvoiceSeven_VsBar_VisibleChanged)
 
-        ' Mono の DataGridView は描画の度にスクロールバーの表示を決め直すので、再表示すると描画が止まらない（Mono では再表示しない）
-        If Me.spr_BeforeInvoiceSevenVsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
+        If Me.spr_BeforeInvoiceSevenVsBar.Visible = False Then
 
             Dim intVsBarWidth As Integer = 2
 
@@ -367,6 +369,9 @@ Partial Public Class InvoiceSevenUserListControl
     ''' <param name="datagrid"></param>
     ''' <remarks></remarks>
     Private Sub spr_AfterInvoiceSeven_ScrollBar_Load(ByVal datagrid As DataGridView)
+        ' Mono の DataGridView は描画のたびにスクロールバーを隠すため、表示し直すと描画が終わらない。
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Sub
+
 
         For Each cnt As Control In datagrid.Controls
 
@@ -410,8 +415,7 @@ Partial Public Class InvoiceSevenUserListControl
         RemoveHandler spr_AfterInvoiceSevenVsBar.VisibleChanged _
                 , New EventHandler(AddressOf spr_AfterInvoiceSeven_VsBar_VisibleChanged)
 
-        ' Mono の DataGridView は描画の度にスクロールバーの表示を決め直すので、再表示すると描画が止まらない（Mono では再表示しない）
-        If Me.spr_AfterInvoiceSevenVsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
+        If Me.spr_AfterInvoiceSevenVsBar.Visible = False Then
             Dim intVsBarWidth As Integer = 2
 
             'スクロールが外されている場合（つまりスクロールしない場合）

@@ -23,7 +23,7 @@ Namespace Business.Ledger.MInsurance
         ''' （InnerException のメッセージは「該当する保険者は存在しません。」）。
         ''' </summary>
         Public Function GetInsurance(ByVal insuranceCode As String, ByVal serviceYmm As String) As Insurance
-            Return LedgerDB.Run("保険者番号:" & insuranceCode & " 提供年月:" & serviceYmm, Function(conn) InsuranceLedgerDAO.FindInsurance(conn, insuranceCode, Left(serviceYmm, 6)))
+            Return BusinessDataAccess.Read(Function(conn) InsuranceLedgerDAO.FindInsurance(conn, insuranceCode, Left(serviceYmm, 6)), "保険者番号:" & insuranceCode & " 提供年月:" & serviceYmm)
         End Function
 
     End Class

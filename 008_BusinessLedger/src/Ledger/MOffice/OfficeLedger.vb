@@ -36,7 +36,7 @@ Namespace Business.Ledger.MOffice
             If officeNo Is Nothing Then Return Nothing
             SyncLock offices
                 If Not offices.ContainsKey(officeNo) Then
-                    offices.Add(officeNo, LedgerDB.Run("事業所番号:" & officeNo, Function(conn) OfficeLedgerDAO.FindOffice(conn, officeNo)))
+                    offices.Add(officeNo, BusinessDataAccess.Read(Function(conn) OfficeLedgerDAO.FindOffice(conn, officeNo), "事業所番号:" & officeNo))
                 End If
                 Dim office As Office = CType(offices(officeNo), Office)
                 If office Is Nothing Then Return Nothing
@@ -47,7 +47,7 @@ Namespace Business.Ledger.MOffice
         ''' <summary>全事業所（Office）のリスト（事業所番号順）</summary>
         Public Function GetOffices() As IList
             Dim result As IList = New ArrayList
-            For Each officeNo As String In LedgerDB.Run(Nothing, Function(conn) OfficeLedgerDAO.FindOfficeNos(conn))
+            For Each officeNo As String In BusinessDataAccess.Read(Function(conn) OfficeLedgerDAO.FindOfficeNos(conn))
                 result.Add(GetOffice(officeNo))
             Next
             Return result
@@ -102,8 +102,7 @@ Namespace Business.Ledger.MOffice
                                 "AND CTR.DB_TKYSTA_YMM <= ? AND CTR.DB_TKYEND_YMM >= ? " &
                                 "AND SKB.DB_TKYSTA_YMM <= ? AND SKB.DB_TKYEND_YMM >= ? " &
                                 "ORDER BY SKB.DB_YSK_BAN "
-            Return LedgerDB.Run("事業所番号:" & officeNo & " 識別番号:" & identificationNo,
-                Function(conn)
+            Return BusinessDataAccess.Read(Function(conn)
                     Dim result As IList = New ArrayList
                     LedgerDB.Read(conn, sql, Sub(dr) result.Add(LedgerDB.Str(dr, "DB_YSK_BAN")),
                                   New OleDbParameter("JGY.DB_JGS_BAN", officeNo), New OleDbParameter("CTR.DB_KKNJHOSKB_BAN", identificationNo),
@@ -111,7 +110,7 @@ Namespace Business.Ledger.MOffice
                                   New OleDbParameter("CTR.DB_TKYSTA_YMM", month), New OleDbParameter("CTR.DB_TKYEND_YMM", month),
                                   New OleDbParameter("SKB.DB_TKYSTA_YMM", month), New OleDbParameter("SKB.DB_TKYEND_YMM", month))
                     Return result
-                End Function)
+                End Function, "事業所番号:" & officeNo & " 識別番号:" & identificationNo)
         End Function
 
     End Class

@@ -22,7 +22,7 @@ Namespace Business.Ledger.MUser
         ''' 被保険者番号と保険者番号（8桁）で利用者を取得する。台帳に無い利用者は業務例外。
         ''' </summary>
         Public Function GetUser(ByVal insuredNo As String, ByVal insuranceNo As String) As User
-            Return LedgerDB.Run("被保険者番号:" & insuredNo & " 保険者番号:" & insuranceNo, Function(conn) UserLedgerDAO.FindUser(conn, insuredNo, insuranceNo))
+            Return BusinessDataAccess.Read(Function(conn) UserLedgerDAO.FindUser(conn, insuredNo, insuranceNo), "被保険者番号:" & insuredNo & " 保険者番号:" & insuranceNo)
         End Function
 
     End Class

@@ -1,11 +1,11 @@
-Namespace Business.Benefit
+Namespace Business
 
     ''' <summary>
-    ''' ビジネスオブジェクトのデータベースアクセス共通処理です。
+    ''' ビジネスオブジェクト（台帳・マスタ・帳票）のデータベースアクセス共通処理です。
     ''' 接続は呼び出し毎にDAO.ConnectionFactoryから取得して必ず閉じ、書込みは一つのトランザクションで行います。
     ''' 例外はBusinessException（DAOExceptionはその派生）として上げます（画面はBusinessExceptionを表示します）。
     ''' </summary>
-    Friend NotInheritable Class BusinessDataAccess
+    Public NotInheritable Class BusinessDataAccess
 
         Private Sub New()
         End Sub
@@ -14,8 +14,9 @@ Namespace Business.Benefit
         ''' 接続を開いて読込み処理を行います。
         ''' </summary>
         ''' <param name="find">読込み処理</param>
+        ''' <param name="key">エラー時にログへ出す検索キー</param>
         ''' <returns>読込み処理の結果</returns>
-        Friend Shared Function Read(Of T)(ByVal find As Func(Of IDbConnection, T)) As T
+        Public Shared Function Read(Of T)(ByVal find As Func(Of IDbConnection, T), Optional ByVal key As String = Nothing) As T
 
             Dim conn As IDbConnection = Nothing
 
@@ -23,8 +24,11 @@ Namespace Business.Benefit
                 conn = Global.DAO.ConnectionFactory.GetOpenConnection()
                 Return find(conn)
 
+            Catch ex As BusinessException
+                Throw
+
             Catch ex As Exception
-                Throw ToBusinessException(ex)
+                Throw ToBusinessException(ex, key)
 
             Finally
                 If conn IsNot Nothing Then conn.Close()
@@ -38,7 +42,7 @@ Namespace Business.Benefit
         ''' </summary>
         ''' <param name="read">書込み前の読込み処理（不要な場合Nothing）</param>
         ''' <param name="write">書込み処理</param>
-        Friend Shared Sub Write(ByVal read As Action(Of IDbConnection), ByVal write As Action(Of IDbTransaction))
+        Public Shared Sub Write(ByVal read As Action(Of IDbConnection), ByVal write As Action(Of IDbTransaction))
 
             Dim conn As IDbConnection = Nothing
             Dim tx As IDbTransaction = Nothing
@@ -53,7 +57,8 @@ Namespace Business.Benefit
 
             Catch ex As Exception
                 If tx IsNot Nothing Then tx.Rollback()
-                Throw ToBusinessException(ex)
+                If TypeOf ex Is BusinessException Then Throw
+                Throw ToBusinessException(ex, Nothing)
 
             Finally
                 If conn IsNot Nothing Then conn.Close()
@@ -62,15 +67,13 @@ Namespace Business.Benefit
         End Sub
 
         ''' <summary>
-        ''' 例外をBusinessExceptionにします。BusinessException（DAOExceptionを含む）はそのまま、その他の例外はログを出力してEKB001で包みます。
+        ''' 業務例外以外の例外をEKB001の業務例外で包みます。該当なし（EntityNotFoundException）以外はログを出力します。
         ''' </summary>
-        Private Shared Function ToBusinessException(ByVal ex As Exception) As BusinessException
+        Private Shared Function ToBusinessException(ByVal ex As Exception, ByVal key As String) As BusinessException
 
-            If TypeOf ex Is BusinessException Then
-                Return DirectCast(ex, BusinessException)
+            If Not TypeOf ex Is Global.DAO.EntityNotFoundException Then
+                Global.Util.Logger.LogUtil.WriteLog(ex, key)
             End If
-
-            Global.Util.Logger.LogUtil.WriteLog(ex, Nothing)
             Return New BusinessException(Global.Util.Resource.UIMessageResource.GetInstance().GetUIMessage("EKB001").GetMessage(), ex)
 
         End Function
