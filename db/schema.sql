@@ -350,7 +350,7 @@ CREATE TABLE T0TNK01 (
 
 -- ===== ledgers, service master (008_BusinessLedger) =====
 -- 008_BusinessLedger: ledger columns and tables read by Business.Ledger.* / Business.Master.*,
--- and the plainest seed rows (login office 1234567890, five users, insurers 131011 and 131029).
+-- and the plainest seed rows (login office 1234567890, six users, insurers 131011 and 131029).
 -- Loaded after db/schema.sql, which defines T2RYS01/03/04/05/08, T2JGY02, T0SKB01, T0CTR01,
 -- T1MST04 and T1MST05 with the columns the given SQL uses.
 SET NAMES utf8mb4;

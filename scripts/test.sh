@@ -18,7 +18,7 @@ cp "$runner"/xunit.* "$out/"   # the runner beside the tests: Application.Startu
 timeout 1800 xvfb-run -a mono "$out/xunit.console.exe" "$out/Tests.dll" -noshadow -parallel none "$@" 2>&1 | tee "$log"
 sum=$(grep -E 'Total: [0-9]+' "$log" | tail -1)
 total=$(echo "$sum" | sed -E 's/.*Total: ([0-9]+).*/\1/'); failed=$(echo "$sum" | sed -E 's/.*Failed: ([0-9]+).*/\1/'); errors=$(echo "$sum" | sed -E 's/.*Errors: ([0-9]+).*/\1/'); skipped=$(echo "$sum" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
-[ -n "$sum" ] || { total=0; failed=1; errors=0; skipped=0; }
+[ -n "$sum" ] || { total=1; failed=1; errors=0; skipped=0; }
 failed=$((failed + errors)); passed=$((total - failed - skipped))
 echo "$passed passed, $failed failed"
 [ "$failed" -eq 0 ] && [ "$total" -gt 0 ]

@@ -468,16 +468,20 @@ Public Class BenefitSlipTests
     End Sub
 
     <Fact>
-    Public Sub KindLimitOverrunShowsMessageAndSavesNothing()
+    Public Sub KindLimitIsTheInsurersLimitForTheCareState()
+        ' 佐藤 花子（要介護3）: 保険者 131011 の訪問介護の種類支給限度額 14,000 単位まで保存できる
         Const month As String = "202609"
+        Const sato As String = "0000000002"
         Dim list As BenefitUserListControl = OpenList(month)
-        SelectUser(list, Yamada)
+        SelectUser(list, sato)
         Tool(list, 2)
         Dim input As BenefitInputControl = OpenInput()
-        AddLine(input, 0, "11", "8001")
+        AddLine(input, 0, "11", "14001")
         ChooseCareManager(input, "12345678")
         Assert.Equal({"簡易入力ソフト（WKN047）"}, Click(input, "btn_Commit"))
-        Assert.Equal(0, Slips(month))
+        ChangeLine(input, 0, "14000")
+        Assert.Empty(Click(input, "btn_Commit"))
+        Assert.Equal(1, TestDb.Count("SELECT COUNT(*) FROM T3KYU01 WHERE DB_SVSTSY_YMM = ? AND DB_HHS_BAN = ?", month, sato))
     End Sub
 
 End Class

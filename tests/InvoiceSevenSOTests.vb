@@ -35,7 +35,7 @@ Public Class InvoiceSevenSOTests
         OpenMonth("202405")
         ' 総合事業 AF のサービスコード（標準 000000 と保険者 131011・131029 の 1111・4001）
         Assert.Equal(6, Grid("spr_ConditionInvoiceSevenSO").RowCount)
-        Assert.Equal(New String() {"0000000001", "0000000002", "0000000003", "0000000004", "0000000005"}, Column("spr_BeforeInvoiceSevenSO", 2))
+        Assert.Equal(New String() {"0000000001", "0000000002", "0000000003", "0000000004", "0000000005", "0000000006"}, Column("spr_BeforeInvoiceSevenSO", 2))
         Assert.Equal("事業対象者", CStr(BeforeRow("0000000004").Cells(4).Value))
         Assert.Equal("131011", CStr(BeforeRow("0000000004").Cells(5).Value))
         Assert.False(Grid("spr_BeforeInvoiceSevenSO").Enabled)
@@ -56,13 +56,13 @@ Public Class InvoiceSevenSOTests
         Try
             OpenMonth("202407")
             FixCodes(0)
-            BeforeRow("0000000091").Cells(0).Value = True
+            Tick("0000000091")
             Assert.Equal(New String() {"WKN175"}, answers.Codes.ToArray())
             Assert.False(CBool(BeforeRow("0000000091").Cells(0).Value))
 
-            BeforeRow("0000000003").Cells(0).Value = True
+            Tick("0000000003")
             Assert.True(CBool(BeforeRow("0000000003").Cells(0).Value))
-            Assert.Equal("1／6 名", Ctl(Of Label)("lbl_BeforeUserCount").Text.Trim())
+            Assert.Equal("1／7 名", Ctl(Of Label)("lbl_BeforeUserCount").Text.Trim())
             Assert.Equal(1, answers.Codes.Count)
         Finally
             For Each table As String In New String() {"T2RYS01", "T2RYS03", "T2RYS05"}
@@ -106,6 +106,7 @@ Public Class InvoiceSevenSOTests
 
         Assert.Empty(answers.Codes)
         Assert.Equal(New String() {"鈴木 一郎", "高橋 よし子"}, Column("spr_AfterInvoiceSevenSO", 0))
+        Assert.True(Ctl(Of Button)("btn_Reference").Enabled)
         Assert.Equal(1, TestDb.Count("SELECT COUNT(*) FROM T3INF01 WHERE DB_KKNJHOSKB_BAN = '7113' AND DB_TSY_YMM = ? AND DB_SKY_YMM = '999999'", "202408"))
         ' 要支援２、AF1111 442単位 × 1回、地域単価 10.00円（131029 独自単価 1000）→ 4,420円
         Assert.Equal(1, TestDb.Count("SELECT COUNT(*) FROM T3KHN01 WHERE DB_SVSTKY_YMM = ? AND DB_YSK_BAN = '28' AND DB_HHS_BAN = '0000000003' AND DB_YKGJTIKBN_COD = '13'", "202408"))
@@ -114,7 +115,7 @@ Public Class InvoiceSevenSOTests
         ' 住所地特例の利用者は明細に施設所在保険者番号 131011
         Assert.Equal(1, TestDb.Count("SELECT COUNT(*) FROM T3MEI01 WHERE DB_SVSTKY_YMM = ? AND DB_HHS_BAN = '0000000004' AND DB_SSPWI_BAN = '131011'", "202408"))
         ' 作成した利用者は作成対象から外れる
-        Assert.Equal(New String() {"0000000001", "0000000002", "0000000005"}, Column("spr_BeforeInvoiceSevenSO", 2))
+        Assert.Equal(New String() {"0000000001", "0000000002", "0000000005", "0000000006"}, Column("spr_BeforeInvoiceSevenSO", 2))
     End Sub
 
     <Fact>
@@ -168,9 +169,9 @@ Public Class InvoiceSevenSOTests
         FixCodes(0)
         Dim header As New DataGridViewCellMouseEventArgs(1, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Invoke(screen, "spr_BeforeInvoiceSevenSO_ColumnHeaderMouseClick", Grid("spr_BeforeInvoiceSevenSO"), header)
-        Assert.Equal(New String() {"佐藤 花子", "高橋 よし子", "田中 次郎", "山田 太郎"}, Column("spr_BeforeInvoiceSevenSO", 1))
+        Assert.Equal(New String() {"伊藤 うめ", "佐藤 花子", "高橋 よし子", "田中 次郎", "山田 太郎"}, Column("spr_BeforeInvoiceSevenSO", 1))
         Invoke(screen, "spr_BeforeInvoiceSevenSO_ColumnHeaderMouseClick", Grid("spr_BeforeInvoiceSevenSO"), header)
-        Assert.Equal(New String() {"山田 太郎", "田中 次郎", "高橋 よし子", "佐藤 花子"}, Column("spr_BeforeInvoiceSevenSO", 1))
+        Assert.Equal(New String() {"山田 太郎", "田中 次郎", "高橋 よし子", "佐藤 花子", "伊藤 うめ"}, Column("spr_BeforeInvoiceSevenSO", 1))
     End Sub
 
     <Fact>
@@ -185,6 +186,22 @@ Public Class InvoiceSevenSOTests
                 Dim open As String() = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso f.Text.EndsWith("（参照）")).Select(Function(f) f.Text).ToArray()
                 Assert.Equal(New String() {titles(i)}, open)
             Next
+        Finally
+            Invoke(screen, "ReferenceModeClose")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ServiceMasterFindsTheEnterpriseServiceCode()
+        Invoke(screen, "mnu_ServiceMasterControl_Click", Nothing, EventArgs.Empty)
+        Dim master As UI.SCR.ServiceMasterControl = Ctl(Of UI.SCR.ServiceMasterControl)("serviceMasterControl")
+        Try
+            Member(Of TextBox)(master, "txtKind").Text = "AF"
+            Member(Of TextBox)(master, "txtItem").Text = "1111"
+            Member(Of CustomControl.CustomDateTime)(master, "dtMonth").DominicalDate = "202611"
+            Invoke(master, "Search")
+            Dim shown As DataGridView = CType(GetType(UI.Ledger.LedgerViewForm).GetField("grid", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(master), DataGridView)
+            Assert.Equal(New String() {"AF1111", "介護予防ケアマネジメントＡ", "442"}, shown.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray())
         Finally
             Invoke(screen, "ReferenceModeClose")
         End Try
@@ -283,8 +300,16 @@ Public Class InvoiceSevenSOTests
         BeforeRow(insuredNo).Cells(0).Value = True
         Handler("btn_Commit_Click")
         Assert.Empty(answers.Codes)
-        Dim result As DataGridView = Grid("spr_AfterInvoiceSevenSO")
-        result.Rows(0).Selected = True
+    End Sub
+
+    ''' <summary>利用者がチェックボックスを押して離れた時と同じく、セルを編集してチェックを付け、編集を終える</summary>
+    Private Sub Tick(ByVal insuredNo As String)
+        Dim list As DataGridView = Grid("spr_BeforeInvoiceSevenSO")
+        list.CurrentCell = BeforeRow(insuredNo).Cells(0)
+        list.BeginEdit(False)
+        CType(list.CurrentCell, IDataGridViewEditingCell).EditingCellFormattedValue = True
+        CType(list.CurrentCell, IDataGridViewEditingCell).EditingCellValueChanged = True
+        list.EndEdit()
     End Sub
 
     ''' <summary>印刷の出力先を新しいフォルダにして action を行い、出力されたファイルの内容を返す。</summary>

@@ -207,7 +207,7 @@ Public Class InvoiceSevenTests
         Try
             Dim users = Function(screen As Form) Grid(screen, "spr_BeforeInvoiceSeven").Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(2).Value)).ToList()
             Assert.Equal(New String() {"0000000001", "0000000002", "0000000005"}, users(nursing).OrderBy(Function(s) s).ToArray())
-            Assert.Equal(New String() {"0000000003"}, users(prevention).ToArray())
+            Assert.Equal(New String() {"0000000003", "0000000006"}, users(prevention).ToArray())
             Assert.Equal(0, Grid(nursing, "spr_AfterInvoiceSeven").RowCount)
         Finally
             nursing.Dispose()
@@ -390,7 +390,13 @@ Public Class InvoiceSevenTests
     End Sub
 
     <Fact>
-    Public Sub HistoryReopensTheCreatedForms()
+    Public Sub HistoryReopensTheCreatedFormsOfItsOwnKind()
+        ' 同じ月に様式第七（43）も作成しておく：様式第七の二の参照には出ない
+        Dim nursing As InvoiceSevenUserListControl = Open("43", "202511")
+        SetConditions(nursing)
+        InputCareManager(nursing, "0000000001", "12345678")
+        Create(nursing, "0000000001")
+        nursing.Dispose()
         Dim screen As InvoiceSevenUserListControl = Open("46", "202511")
         Try
             SetConditions(screen)

@@ -40,7 +40,7 @@ Namespace UI.SCR
             UIDateUtil.SetOfferMonth(dtMonth)
         End Sub
 
-        ''' <summary>サービスコードを引いて表示する（無ければ第4引数を True にしてもう一度引く。一覧画面と同じ）。</summary>
+        ''' <summary>サービスコードを引いて表示する（無ければ第4引数を True にしてもう一度引き、それでも無ければ総合事業のサービスコードを引く）。</summary>
         Private Sub Search()
             Dim kind As String = txtKind.Text.Trim().ToUpperInvariant()
             Dim item As String = txtItem.Text.Trim()
@@ -50,7 +50,15 @@ Namespace UI.SCR
                 careService = ServiceMaster.GetInstance().GetCareService(kind, item, month, True, True)
             End If
             If careService Is Nothing Then
-                AddRow("", "該当するサービスコードはありません。")
+                ' 介護サービスに無ければ総合事業（標準 000000）のサービスコードを引く
+                Dim enterpriseService As EnterpriseService = ServiceMaster.GetInstance().GetEnterpriseService(kind, item, month, "000000")
+                If enterpriseService Is Nothing Then
+                    AddRow("", "該当するサービスコードはありません。")
+                    Return
+                End If
+                AddRow("サービスコード", kind & item)
+                AddRow("サービス名称", enterpriseService.GetServiceName())
+                AddRow("単位数", enterpriseService.GetUnitage().ToString("#,0"))
                 Return
             End If
             AddRow("サービスコード", careService.GetServiceKindCode() & careService.GetServiceItemCode())

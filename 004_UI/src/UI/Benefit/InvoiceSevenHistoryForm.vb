@@ -12,6 +12,7 @@ Public Class InvoiceSevenHistoryForm
     Private unTransmissionClaimYear As ClaimYear = Nothing
     Private transmissionClaimYears As IList = Nothing
     Private serviceMonth As String = String.Empty
+    Private serviceKindCode As String = String.Empty
 
     '処理結果の状態を表すフラグ
     Private unTransmissionInvoiceSeven As Boolean = False
@@ -41,7 +42,7 @@ Public Class InvoiceSevenHistoryForm
 #Region "処理"
 
     '実処理メソッド
-    Public Overloads Function ShowDialog(ByVal owner As IWin32Window, ByVal serviceMonth As String) As DialogResult
+    Public Overloads Function ShowDialog(ByVal owner As IWin32Window, ByVal serviceMonth As String, ByVal serviceKindCode As String) As DialogResult
 
         '再描画処理
         isLoad = True
@@ -49,6 +50,7 @@ Public Class InvoiceSevenHistoryForm
         ' Kept so DoOptionBtnSelect can rebuild the history list when the radio choice changes
         ' later.
         Me.serviceMonth = serviceMonth
+        Me.serviceKindCode = serviceKindCode
 
         '未送信提供年月、送信済提供年月を取得する
         unTransmissionClaimYear = GetDataToUnTransmissionClaimYear(serviceMonth)
@@ -229,7 +231,7 @@ Public Class InvoiceSevenHistoryForm
 
         '未送信の提供年月に七号ファイル保険者情報が存在する場合
         Dim controller As New InvoiceSevenController
-        Return controller.GetInvoiceSevenInfoList2(claimYear)
+        Return controller.GetInvoiceSevenInfoList2(claimYear, serviceKindCode)
     End Function
 
 
@@ -269,7 +271,7 @@ Public Class InvoiceSevenHistoryForm
                 ' Only claim years with exchange identification "7111" that have at least one
                 ' insurer record are listed. This queries the controller once per candidate.
                 If claimYear.GetExchangeInfoIdentificationNo.Equals("7111") AndAlso
-                    controller.GetInvoiceSevenInfoList2(claimYear).Count > 0 Then
+                    controller.GetInvoiceSevenInfoList2(claimYear, serviceKindCode).Count > 0 Then
 
                     '選択したインスタンスのキー：作成完了日、値：提供年月
                     'を詰め込み、ソート済リストを作成する
@@ -342,7 +344,7 @@ Public Class InvoiceSevenHistoryForm
             unTransmissionInvoiceSeven = False
             ' Insurer records for a history entry are fetched again at selection time for the
             ' chosen claim year.
-            invoiceSevenInfoList = controller.GetInvoiceSevenInfoList2(claimYear)
+            invoiceSevenInfoList = controller.GetInvoiceSevenInfoList2(claimYear, serviceKindCode)
 
         End If
 

@@ -769,11 +769,11 @@ Partial Public Class InvoiceSevenSOUserListControl
                     ' insurer for the service month, the tick is taken back and WKN175 is shown by
                     ' the handler below.
                     If Controller.checkAreaPriceMaster(InvoiceSevenSOCreationUser.GetInsuranceNo(), InvoiceSevenSOCreationUser.GetHokensyaNo(), "AF", serviceMonth) Is Nothing Then
-                        ' EndEdit comes first so the open checkbox edit is closed before the tick
-                        ' is forced back to False. Setting the value raises CellValueChanged
-                        ' again, which repaints the row as unticked and recounts the label before
-                        ' the throw.
-                        spr_BeforeInvoiceSevenSO.EndEdit()
+                        ' CancelEdit comes first so the open checkbox edit is closed, without being
+                        ' committed again, before the tick is forced back to False. Setting the
+                        ' value raises CellValueChanged again, which repaints the row as unticked
+                        ' and recounts the label before the throw.
+                        spr_BeforeInvoiceSevenSO.CancelEdit()
                         spr_BeforeInvoiceSevenSO.Rows(row).Cells(0).Value = False
                         ' Throwing skips the colour steps below, so the row's colour comes from
                         ' the nested CellValueChanged call made when the tick was cleared.

@@ -318,7 +318,6 @@ Partial Public Class InvoiceSevenSOUserListControl
                 Me.SetControlToSetServiceCodeBtn(True)
                 Me.SetControlToAfterInvoiceSevenSOList(1)
 
-                Me.SetControlToReferenceBtn(True)
                 '表示の初期化
                 Me.icmb_Hyoji.SelectedIndex = 0
 
@@ -327,6 +326,7 @@ Partial Public Class InvoiceSevenSOUserListControl
                 Me.SetControlToTabInvoceSevenSOBefore(True)
 
                 Me.SetSheetViewAddSelection(Me.spr_AfterInvoiceSevenSO, 0)
+                Me.SetControlToReferenceBtn(True)
                 'データ取得後に初期化されるので先頭のタブを選択します。
                 Me.tab_InvoiceSevenSOSelected(0)
 
@@ -396,9 +396,6 @@ Partial Public Class InvoiceSevenSOUserListControl
 
             Me.SetControlToSetServiceCodeBtn(False)
 
-            '照会or予定データ表示
-            Me.SetControlToReferenceBtn(True)
-
             Me.DoInvoiceSevenSOTabSelectedIndexChanged()
 
             Me.SetDataToCountTitle()
@@ -408,6 +405,8 @@ Partial Public Class InvoiceSevenSOUserListControl
             '選択状態の設定
             Me.SetSheetViewAddSelection(Me.spr_BeforeInvoiceSevenSO, 0)
             Me.SetSheetViewAddSelection(Me.spr_AfterInvoiceSevenSO, 0)
+            '照会or予定データ表示
+            Me.SetControlToReferenceBtn(True)
 
             ''データ取得後に初期化されるので2番目のタブを選択します。
             Me.tab_InvoiceSevenSOSelected(1)

@@ -527,7 +527,6 @@ Partial Public Class InvoiceSevenSOUserListControl
 
         SetControlToInputBtn(False)
         SetControlToCommitBtn(False)
-        SetControlToReferenceBtn(True)
 
         SetSheetViewAddSelection(spr_ConditionInvoiceSevenSO, 0)
         conditionInvoiceSevenSOActiveRow = 0
@@ -536,6 +535,7 @@ Partial Public Class InvoiceSevenSOUserListControl
         beforeInvoiceSevenSOActiveRow = 0
 
         SetSheetViewAddSelection(spr_AfterInvoiceSevenSO, 0)
+        SetControlToReferenceBtn(True)
         afterInvoiceSevenSOActiveRow = 0
 
         ' This joins the insurer numbers with commas, e.g. "131011,131029", as the single WK0025

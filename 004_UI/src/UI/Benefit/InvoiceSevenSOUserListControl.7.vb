@@ -155,13 +155,13 @@ Namespace UI.Benefit
                 SetSheetViewAddSelection(spr_ConditionInvoiceSevenSO, 0)
                 SetControlToSetServiceCodeBtn(True)
                 SetControlToAfterInvoiceSevenSOList(1)
-                SetControlToReferenceBtn(True)
 
                 icmb_Hyoji.SelectedIndex = 0
 
                 SetDataToCountTitle()
                 SetControlToTabInvoceSevenSOBefore(True)
                 SetSheetViewAddSelection(spr_AfterInvoiceSevenSO, 0)
+                SetControlToReferenceBtn(True)
                 tab_InvoiceSevenSOSelected(0)
 
             Catch ex As Exception

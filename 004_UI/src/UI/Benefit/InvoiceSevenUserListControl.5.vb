@@ -192,7 +192,7 @@ Namespace UI.Benefit
 
             Dim serviceMonth As String = Util.DateUtil.ToDominicalMonth(Me.idt_ServiceMonth.JapaneseDate)
             Dim InvoiceSevenHistoryForm As New InvoiceSevenHistoryForm
-            InvoiceSevenHistoryForm.ShowDialog(Me, serviceMonth)
+            InvoiceSevenHistoryForm.ShowDialog(Me, serviceMonth, serviceKindCode)
 
             If InvoiceSevenHistoryForm.IsSelectedInvoiceSeven = True Then
 
