@@ -65,15 +65,21 @@ Public Class DataAccessTests
         Assert.Equal(0, TestDb.Count("SELECT COUNT(*) FROM T3KYU01 WHERE DB_SVSTSY_YMM = ?", "202502"))
     End Sub
 
-    <Fact>
-    Public Sub ClaimYearIsFoundUntransmittedAndNextNumberFollows()
-        Dim office As Business.Ledger.MOffice.TO.Office = Business.Ledger.MOffice.OfficeLedger.GetInstance().GetLoginOffice()
+    ''' <summary>ログイン事業所の給付管理票（8121）の未送信の請求年度（連番 1）</summary>
+    Private Shared Function UntransmittedClaimYear(ByVal serviceMonth As String) As ClaimYear
         Dim claim As New ClaimYear()
         claim.SetOfficeNo(TestDb.OfficeNo)
         claim.SetExchangeInfoIdentificationNo("8121")
-        claim.SetServiceMonth("202503")
+        claim.SetServiceMonth(serviceMonth)
         claim.SetInvoiceYmmSeqNo(1)
         claim.SetClaimMonth("999999")
+        Return claim
+    End Function
+
+    <Fact>
+    Public Sub ClaimYearIsFoundUntransmittedAndNextNumberFollows()
+        Dim office As Business.Ledger.MOffice.TO.Office = Business.Ledger.MOffice.OfficeLedger.GetInstance().GetLoginOffice()
+        Dim claim As ClaimYear = UntransmittedClaimYear("202503")
         Dim dao As IClaimYearDAO = SenderDAOFactory.GetClaimYearsDAO()
         Dim con As IDbConnection = Global.DAO.ConnectionFactory.GetOpenConnection()
         Try
@@ -92,12 +98,7 @@ Public Class DataAccessTests
 
     <Fact>
     Public Sub DuplicateClaimYearRaisesDAOException()
-        Dim claim As New ClaimYear()
-        claim.SetOfficeNo(TestDb.OfficeNo)
-        claim.SetExchangeInfoIdentificationNo("8121")
-        claim.SetServiceMonth("202505")
-        claim.SetInvoiceYmmSeqNo(1)
-        claim.SetClaimMonth("999999")
+        Dim claim As ClaimYear = UntransmittedClaimYear("202505")
         Dim dao As IClaimYearDAO = SenderDAOFactory.GetClaimYearsDAO()
         Dim con As IDbConnection = Global.DAO.ConnectionFactory.GetOpenConnection()
         Try

@@ -59,8 +59,15 @@ Public Class BenefitCreationInfo
 	''' 作成区分名（新規・修正・取消）の取得
 	''' </summary>
 	Public Function GetMakingDivisionName() As String
+		Return GetMakingDivisionName(Me.makingDivisionCode)
+	End Function
+
+	''' <summary>
+	''' 作成区分コードの名称（情報区分マスタの新規・修正・取消、無ければ空）
+	''' </summary>
+	Public Shared Function GetMakingDivisionName(ByVal makingDivisionCode As String) As String
 		For Each item As ControlMaster.TO.CodeName In ControlMaster.CodeNameMaster.GetInstance().GetInformationDivisions()
-			If item.GetCode().Equals(Me.makingDivisionCode) Then
+			If item.GetCode().Equals(makingDivisionCode) Then
 				Return item.GetName()
 			End If
 		Next

@@ -45,7 +45,7 @@ Namespace UI.Print
             Dim writer As New PrintEngine.ReportWriter("Benefit", basic.GetInsuredNo())
             writer.NewPage("給付管理票（" & DateUtil.ToJapaneseMonth(basic.GetServiceMonth()) & "分）")
             writer.AddField("対象年月", DateUtil.ToJapaneseMonth(basic.GetServiceMonth()))
-            writer.AddField("作成区分", GetMakingDivisionName(basic.GetMakingDivisionCode()))
+            writer.AddField("作成区分", BenefitCreationInfo.GetMakingDivisionName(basic.GetMakingDivisionCode()))
             writer.AddField("保険者番号", basic.GetInsuranceNo())
             writer.AddField("被保険者番号", basic.GetInsuredNo())
             writer.AddField("フリガナ", user.GetHurigana())
@@ -77,18 +77,6 @@ Namespace UI.Print
 
             writer.Print(preview, 1)
         End Sub
-
-        ''' <summary>
-        ''' 作成区分名（情報区分マスタの新規・修正・取消）
-        ''' </summary>
-        Private Function GetMakingDivisionName(ByVal makingDivisionCode As String) As String
-            For Each item As Business.ControlMaster.TO.CodeName In Business.ControlMaster.CodeNameMaster.GetInstance().GetInformationDivisions()
-                If item.GetCode().Equals(makingDivisionCode) Then
-                    Return item.GetName()
-                End If
-            Next
-            Return ""
-        End Function
 
     End Class
 
