@@ -358,6 +358,32 @@ Public Class InvoiceSevenTests
             Dim text As String = File.ReadAllText(printed(0))
             Assert.Contains("介護予防支援介護給付費明細書（様式第七の二）", text)
             Assert.Contains("46-1111", text)
+            ' 二度目は印刷が印刷中画面の表示より先に終わる：一度窓を持った画面でも、表示した所で一度だけ閉じる
+            Dim failure As Exception = Nothing
+            Dim worker As New Threading.Thread(
+                Sub()
+                    Try
+                        screen.GetType().GetMethod("DoPrint2", Flags).Invoke(screen, Nothing)
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                End Sub)
+            worker.Start()
+            worker.Join()
+            Assert.Null(failure)
+            Dim preview As PrintPreviewForm = CType(Member(screen, "PrintPreviewForm"), PrintPreviewForm)
+            Dim leftOpen As Boolean = False
+            Dim guard As New Timer() With {.Interval = 5000}
+            AddHandler guard.Tick, Sub()
+                                       guard.Stop()
+                                       leftOpen = True
+                                       preview.DialogResult = DialogResult.Cancel
+                                   End Sub
+            guard.Start()
+            preview.ShowDialog()
+            guard.Dispose()
+            Assert.False(leftOpen)
+            Assert.Equal(2, Directory.GetFiles(folder).Length)
         Finally
             screen.Dispose()
             Environment.SetEnvironmentVariable("CAREBILLING_PRINT", Nothing)
@@ -397,10 +423,13 @@ Public Class InvoiceSevenTests
         InputCareManager(nursing, "0000000001", "12345678")
         Create(nursing, "0000000001")
         nursing.Dispose()
+        Dim prevention As InvoiceSevenUserListControl = Open("46", "202511")
+        SetConditions(prevention)
+        Create(prevention, "0000000003")
+        prevention.Dispose()
+        ' 開き直した画面で参照する
         Dim screen As InvoiceSevenUserListControl = Open("46", "202511")
         Try
-            SetConditions(screen)
-            Create(screen, "0000000003")
             Dim after As DataGridView = Grid(screen, "spr_AfterInvoiceSeven")
             after.RowCount = 0
             WithDialogs(Sub() ToolBar(screen, "tlb_btn_Open"),
@@ -411,6 +440,7 @@ Public Class InvoiceSevenTests
             Assert.Equal(1, after.RowCount)
             Assert.Equal("0000000003", CStr(after.Rows(0).Cells(1).Value))
             Assert.True(CBool(Member(screen, "resultInvoiceSeven")))
+            Assert.True(CType(Member(screen, "btn_Reference"), Button).Enabled)
         Finally
             screen.Dispose()
         End Try

@@ -157,7 +157,6 @@ Namespace UI.Benefit
                     SetControlToOfficeSearchGroup(1)
 
                     SetControlToAfterInvoiceSevenList(1)
-                    SetControlToReferenceBtn(True)
                     icmb_Hyoji.SelectedIndex = 0
 
                     'タイトル行
@@ -165,6 +164,7 @@ Namespace UI.Benefit
                     SetControlToTabInvoceSevenBefore(True)
 
                     SetSheetViewAddSelection(spr_AfterInvoiceSeven, 0)
+                    SetControlToReferenceBtn(True)
 
                     tab_InvoiceSevenSelected(0)
 
@@ -225,7 +225,6 @@ Namespace UI.Benefit
                         Call SetControlToBeforeInvoiceSevenList(0)
                         '請求被保険者一覧を活性にする。
                         Call SetControlToAfterInvoiceSevenList(1)
-                        Call SetControlToReferenceBtn(True)
 
                         DoInvoiceSevenTabSelectedIndexChanged()
 
@@ -237,6 +236,7 @@ Namespace UI.Benefit
 
                         SetSheetViewAddSelection(spr_BeforeInvoiceSeven, 0)
                         SetSheetViewAddSelection(spr_AfterInvoiceSeven, 0)
+                        Call SetControlToReferenceBtn(True)
                         tab_InvoiceSevenSelected(1)
                         spr_AfterInvoiceSeven_ScrollBar_Load(spr_AfterInvoiceSeven)
                     Catch ex As Exception

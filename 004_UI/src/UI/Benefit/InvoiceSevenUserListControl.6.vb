@@ -308,11 +308,11 @@ Partial Public Class InvoiceSevenUserListControl
 
         SetControlToInputBtn(False)
         SetControlToCommitBtn(False)
-        SetControlToReferenceBtn(True)
 
         SetSheetViewAddSelection(Me.spr_BeforeInvoiceSeven, 0)
         beforeInvoiceSevenActiveRow = 0
         SetSheetViewAddSelection(Me.spr_AfterInvoiceSeven, 0)
+        SetControlToReferenceBtn(True)
         afterInvoiceSevenActiveRow = 0
 
         ' Failures are reported only after both lists have been reloaded, so the screen already

@@ -148,8 +148,6 @@ Partial Public Class InvoiceSevenUserListControl
             Call SetControlToOfficeSearchGroup(1)
             '未発行一覧 未送信請求額一覧
             Call SetControlToAfterInvoiceSevenList(1)
-            '参照ボタン
-            Call SetControlToReferenceBtn(True)
 
             icmb_Hyoji.SelectedIndex = 0
 
@@ -159,6 +157,8 @@ Partial Public Class InvoiceSevenUserListControl
             SetControlToTabInvoceSevenBefore(True)
 
             Call SetSheetViewAddSelection(spr_AfterInvoiceSeven, 0)
+            '参照ボタン
+            Call SetControlToReferenceBtn(True)
 
             'タブの切り替え
             Call tab_InvoiceSevenSelected(0)
