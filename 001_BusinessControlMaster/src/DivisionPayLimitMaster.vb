@@ -36,6 +36,7 @@ Public Class DivisionPayLimitMaster
 
         ' Only the first call reaches the database. Later calls return the same list instance,
         ' so changes to the master table are not seen.
+        SyncLock divisionPayLimitMap
         If Not divisionPayLimitMap.ContainsKey("recent") Then
 
             Dim conn As IDbConnection = Global.DAO.ConnectionFactory.GetOpenConnection
@@ -60,6 +61,7 @@ Public Class DivisionPayLimitMaster
                 If conn IsNot Nothing Then conn.Close()
             End Try
         End If
+        End SyncLock
 
         Return CType(divisionPayLimitMap.Item("recent"), IList)
 
