@@ -46,7 +46,7 @@ Public Class IdentificationNoMaster
         ' identification must not be Nothing, because Equals is called on it.
         If identifications Is Nothing Then
 
-            identifications = New SortedList
+            Dim loaded As New SortedList
 
             Dim conn As IDbConnection = Global.DAO.ConnectionFactory.GetOpenConnection
 
@@ -57,9 +57,10 @@ Public Class IdentificationNoMaster
                     ' For example, number "X" and start month "200904" give the key "X200904".
                     ' SortedList.Add throws on a duplicate key, so two rows with the same
                     ' number and start month make the load fail with EKB001.
-                    identifications.Add(path.GetNo & path.GetStartMonth, path)
+                    loaded.Add(path.GetNo & path.GetStartMonth, path)
 
                 Next
+                identifications = loaded
 
             Catch oraEx As Global.DAO.DAOException
                 Throw oraEx
@@ -90,7 +91,7 @@ Public Class IdentificationNoMaster
         ' here.
         If identifications Is Nothing Then
 
-            identifications = New SortedList
+            Dim loaded As New SortedList
 
             Dim conn As IDbConnection = Global.DAO.ConnectionFactory.GetOpenConnection
 
@@ -98,9 +99,10 @@ Public Class IdentificationNoMaster
                 Dim identificationList As IList = ControlMasterDAOFactory.GetIdentificationNoMasterDAO.FindAllIdentificationNo(conn)
 
                 For Each path As IdentificationNo In identificationList
-                    identifications.Add(path.GetNo & path.GetStartMonth, path)
+                    loaded.Add(path.GetNo & path.GetStartMonth, path)
 
                 Next
+                identifications = loaded
 
             Catch oraEx As Global.DAO.DAOException
                 Throw oraEx
