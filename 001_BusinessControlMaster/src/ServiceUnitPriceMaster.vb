@@ -48,6 +48,7 @@ Public Class ServiceUnitPriceMaster
             ' The map is cleared only after the query has returned, and the old month's prices
             ' are discarded.
             unitPriceMap.Clear()
+            Me.serviceYmm = String.Empty
 
             For Each up As ServiceUnitPrice In unitPrices
                 Dim up2 As ServiceUnitPrice
