@@ -106,35 +106,35 @@ Public Class InvoiceSevenOfferService
 			' code other than "43" counts as prevention.
 			If serviceKindCode.Equals("43") Then
 				Me.nursingPrevention = InvoiceSevenService.NursingH1803
-				Me.tokuteiJigyousyo = os.GetTokuteiJigyousyo()
+				If os IsNot Nothing Then Me.tokuteiJigyousyo = os.GetTokuteiJigyousyo()
 			Else
 				Me.nursingPrevention = InvoiceSevenService.NursingH1803
 			End If
 		ElseIf CInt(serviceMonth) < 200904 Then				'新＝「現居宅介護費」
 			If serviceKindCode.Equals("43") Then
 				Me.nursingPrevention = InvoiceSevenService.Nursing
-				Me.tokuteiJigyousyo = os.GetTokuteiJigyousyo()
+				If os IsNot Nothing Then Me.tokuteiJigyousyo = os.GetTokuteiJigyousyo()
 			Else
 				Me.nursingPrevention = InvoiceSevenService.Prevention
 			End If
 		ElseIf CInt(serviceMonth) < 201204 Then		'平成21年4月以降
 			If serviceKindCode.Equals("43") Then
 				Me.nursingPrevention = InvoiceSevenService.NursingH2104
-				Me.tokuteiJigyousyo = os.GetTokuteiJigyousyo()
+				If os IsNot Nothing Then Me.tokuteiJigyousyo = os.GetTokuteiJigyousyo()
 			Else
 				Me.nursingPrevention = InvoiceSevenService.PreventionH2104
 			End If
 		ElseIf CInt(serviceMonth) < 201504 Then		'平成24年4月以降
 			If serviceKindCode.Equals("43") Then
 				Me.nursingPrevention = InvoiceSevenService.NursingH2404
-				Me.tokuteiJigyousyo = os.GetTokuteiJigyousyo()
+				If os IsNot Nothing Then Me.tokuteiJigyousyo = os.GetTokuteiJigyousyo()
 			Else
 				Me.nursingPrevention = InvoiceSevenService.PreventionH2404
 			End If
 		Else
 			If serviceKindCode.Equals("43") Then
 				Me.nursingPrevention = InvoiceSevenService.NursingH2704
-				Me.tokuteiJigyousyo = os.GetTokuteiJigyousyo()
+				If os IsNot Nothing Then Me.tokuteiJigyousyo = os.GetTokuteiJigyousyo()
 			Else
 				Me.nursingPrevention = InvoiceSevenService.PreventionH2704
 			End If
