@@ -84,9 +84,9 @@ Public Class DataController
     '   要介護状態区分の取得
     '   対象サービス年月により対象が変わる
     Public Function GetCareStates(ByVal yyyymm As String) As IList
-        ' CInt throws on an empty or non-numeric month. The comparison is numeric: "200903" gives
-        ' the first list, while "200904" and later give the second.
-        If CInt(yyyymm) < 200904 Then
+        ' CInt throws on an empty or non-numeric month. The comparison is numeric: "202103" gives
+        ' the first list, while "202104" and later give the second.
+        If CInt(yyyymm) < 202104 Then
             Return Business.ControlMaster.CodeNameMaster.GetInstance.GetFrom1804CareStates
         Else
             Return Business.ControlMaster.CodeNameMaster.GetInstance.GetFrom2104CareStates
