@@ -155,7 +155,7 @@ Public Class InvoiceSevenController
     End Sub
 
     Public Function GetCode(ByVal mode As Integer) As String
-        Dim list As IList = Nothing
+        Dim list As IList = New ArrayList
         ' Only mode 1 selects a list.
         If mode = 1 Then
             list = Business.ControlMaster.CodeNameMaster.GetInstance().GetFrom2104CareStates
