@@ -134,6 +134,11 @@ Namespace Solratra.Zalvaria.Jigyosyo.UI.Benefit
             Else
                 'ラジオボタンの対象が、メンテナンス/印刷対象の場合
                 Dim index As Integer = spr_HistoryList_Sheet1.ActiveRowIndex
+                If index < 0 OrElse index >= spr_HistoryList_Sheet1.RowCount Then
+                    '選択可能な行がない場合は無処理
+                    nextMode = nextDispMode.dataNothing
+                    Exit Sub
+                End If
                 ' Column 2 is the hidden column holding the BenefitCreationInfo stored by
                 ' SetDataToHistoryList.
                 objectCreationInfo = DirectCast(spr_HistoryList_Sheet1.Cells(index, 2).Value, BenefitCreationInfo)
