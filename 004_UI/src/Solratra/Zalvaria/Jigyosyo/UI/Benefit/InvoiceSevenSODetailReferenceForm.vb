@@ -166,6 +166,7 @@ Public Class InvoiceSevenSODetailReferenceForm
             Case DispMode.Reference
                 tekiyo.ReadOnly = True
                 sevUnit.ReadOnly = True
+                publicTimes.ReadOnly = True
                 spr_ReferenceInvoiceSevenSO_Sheet1.Columns(9).CellType = tekiyo
                 spr_ReferenceInvoiceSevenSO_Sheet1.Columns(6).CellType = publicTimes
                 spr_ReferenceInvoiceSevenSO_Sheet1.Columns(4).CellType = sevUnit
@@ -237,16 +238,15 @@ Public Class InvoiceSevenSODetailReferenceForm
             'ログインユーザーの公費情報を追加
             publicExpenseListAll = invoiceSevenSO.GetUserPublicExpenseList()
 
-            If publicExpenseListAll.Count > 0 Then
-                ' Keeps only the public expense entries that match the defrayer, beneficiary, law
-                ' number and rate on basicInfo. At least one must match, because index 0 is read
-                ' next.
-                publicExpenseList = (From obj As Object In publicExpenseListAll
+            ' Keeps only the public expense entries that match the defrayer, beneficiary, law
+            ' number and rate on basicInfo. When none match, all three slots are left blank.
+            publicExpenseList = (From obj As Object In publicExpenseListAll
                             Where (CType(obj, UserPublicExpense).GetDefrayerNo.Equals(basicInfo.GetDefrayerNo1) _
                                    And CType(obj, UserPublicExpense).GetBeneficiaryNo.Equals(basicInfo.GetBeneficiaryNo1) _
                                    And CType(obj, UserPublicExpense).GetPublicExpense.GetLawNo.Equals(basicInfo.GetLawNo) _
                                    And CType(obj, UserPublicExpense).GetBenefitRate = basicInfo.GetBenefitRate)).ToList
 
+            If publicExpenseList.Count > 0 Then
                 Dim tempUserPublicExpense As UserPublicExpense = CType(publicExpenseList(0), UserPublicExpense)
                 Dim tempBasicPublicExpense As Business.Invoice.TO.BasicPublicExpense = New Business.Invoice.TO.BasicPublicExpense(tempUserPublicExpense.GetPublicExpense.GetLawNo, tempUserPublicExpense.GetDefrayerNo, tempUserPublicExpense.GetBeneficiaryNo, tempUserPublicExpense.GetBenefitRate, tempUserPublicExpense.GetOwnBurdenAmount)
                 basicInfoParam.AddBasicPublicExpense(tempBasicPublicExpense)
@@ -261,7 +261,7 @@ Public Class InvoiceSevenSODetailReferenceForm
             Else
                 'ログインユーザーの公費情報はない
                 Dim tempBasicPublicExpense As Business.Invoice.TO.BasicPublicExpense
-                ' With no public expense entries, all three slots are blank.
+                ' With no matching public expense entries, all three slots are blank.
                 For i As Integer = 0 To 2
                     tempBasicPublicExpense = New Business.Invoice.TO.BasicPublicExpense("", "", "", 0, 0)
                     basicInfoParam.AddBasicPublicExpense(tempBasicPublicExpense)
@@ -316,9 +316,9 @@ Public Class InvoiceSevenSODetailReferenceForm
                 detailInfoSOConsult.SetRecapitulation(IIf(model.GetValue(rowIndex, 9) Is Nothing, String.Empty, model.GetValue(rowIndex, 9)).ToString)
 
 
-                ' The address is always read from row 0. A blank or "000000" value is saved as
+                ' The address is read from each row. A blank or "000000" value is saved as
                 ' "000000".
-                Dim address As String = dataModel.GetValue(0, 8).ToString
+                Dim address As String = dataModel.GetValue(rowIndex, 8).ToString
 
                 If address.Equals("") OrElse address.Equals("000000") Then
                     detailInfoSOConsult.SetUserAddress("000000")
@@ -846,7 +846,7 @@ Public Class InvoiceSevenSODetailReferenceForm
             End If
 
             Dim unitage As Integer = rowConsult.GetUnitage
-            Dim unitagePrice As Integer = Me.basicInfo.GetJigyoUnitPrice
+            Dim unitagePrice As Integer = rowConsult.GetUnitagePrice
 
             Dim serviceCountBefore As Integer = rowConsult.GetTimes
             Dim publicExpenseCountBefore As Integer = rowConsult.GetPubTimes
@@ -874,9 +874,8 @@ Public Class InvoiceSevenSODetailReferenceForm
 
 
             publicRequest = Me.basicInfo.GetJigyoRequest + ((unitage * (serviceCount - publicServiceCount)) - (unitage * serviceCountBefore - publicExpenseCountServiceUnitBefore)) * unitagePrice
-            ' The amount is units times the stored unit price, and it is shown divided by 100. The
-            ' price comes from basicInfo, which holds the last row's price from loading, not this
-            ' row's own price. For example, 200 units × 1000 = 200,000 stored, shown as 2,000.
+            ' The amount is units times this row's own unit price, and it is shown divided by 100.
+            ' For example, 200 units × 1000 = 200,000 stored, shown as 2,000.
             Me.basicInfo.SetJigyoRequest(publicRequest)
             If publicRequest = 0 Then
                 ied_jigyo_request.Text = ""
