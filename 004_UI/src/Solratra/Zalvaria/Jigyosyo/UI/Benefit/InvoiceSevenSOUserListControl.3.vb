@@ -745,7 +745,7 @@ Namespace Solratra.Zalvaria.Jigyosyo.UI.Benefit
                 Case VAL_ZERO
 
                     If spr_BeforeInvoiceSevenSO.Enabled = False Then
-                        btn_Input.Enabled = False
+                        btn_Commit.Enabled = False
                     ElseIf (spr_BeforeInvoiceSevenSO_Sheet1.ActiveRowIndex >= 0 And _
                             spr_BeforeInvoiceSevenSO_Sheet1.RowCount() <> 0) Then
 
