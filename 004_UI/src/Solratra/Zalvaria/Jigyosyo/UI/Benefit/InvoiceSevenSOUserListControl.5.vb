@@ -414,7 +414,7 @@ Namespace Solratra.Zalvaria.Jigyosyo.UI.Benefit
         Public Sub DoHandle(ByVal e As FormClosingEventArgs) Implements IMenuClosingHandler.DoHandle
             ' Nothing happens unless editing. On an application exit the screen closes with no
             ' prompt and no cleanup. Answering No to C004 cancels the close; any other answer
-            ' removes claim data through InvoiceSevenController and lets the close go on.
+            ' removes claim data through InvoiceSevenSOController and lets the close go on.
             If editting Then
 
                 If e.CloseReason = CloseReason.ApplicationExitCall Then
@@ -427,8 +427,8 @@ Namespace Solratra.Zalvaria.Jigyosyo.UI.Benefit
                     e.Cancel = True
                 Else
                     'FIX_CLOSE:不要データの削除を行う。
-                    Dim controller As InvoiceSevenController = New InvoiceSevenController()
-                    controller.DeleteUnnecessaryClaimYears()
+                    Dim controller As InvoiceSevenSOController = New InvoiceSevenSOController()
+                    controller.DeleteUnnecessaryClaimYears(deletedList)
                 End If
 
             End If
