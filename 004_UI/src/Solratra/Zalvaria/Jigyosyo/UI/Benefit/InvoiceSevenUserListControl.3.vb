@@ -596,7 +596,7 @@ Partial Public Class InvoiceSevenUserListControl
     ''' <remarks></remarks>
     Private Sub spr_BeforeInvoiceSeven_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles spr_BeforeInvoiceSeven.KeyDown
         'CTRL+V
-        If e.KeyCode = System.Windows.Forms.Keys.V Then
+        If e.Control AndAlso e.KeyCode = System.Windows.Forms.Keys.V Then
             e.Handled = True
             Exit Sub
         End If
