@@ -436,7 +436,7 @@ Partial Public Class InvoiceSevenUserListControl
 
             ' Example: a saved row of 7 with 5 rows left selects row 4; with no rows left the
             ' index is -1.
-            If afterInvoiceSevenActiveRow > spr_AfterInvoiceSeven_Sheet1.RowCount Then
+            If afterInvoiceSevenActiveRow >= spr_AfterInvoiceSeven_Sheet1.RowCount Then
                 selectViewIndex = spr_AfterInvoiceSeven_Sheet1.RowCount - 1
             ElseIf spr_AfterInvoiceSeven_Sheet1.RowCount = 0 Then
 
