@@ -506,7 +506,7 @@ Partial Public Class InvoiceSevenUserListControl
             ' 指定行にフォーカスする
             spread.ActiveRowIndex = row
             ' アクティブ行を選択する 
-            spread.AddSelection(row, 0, 6, 1)
+            spread.AddSelection(row, 0, 1, 6)
         End If
     End Sub
 
