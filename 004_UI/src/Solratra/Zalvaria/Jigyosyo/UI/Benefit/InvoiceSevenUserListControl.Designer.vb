@@ -1390,13 +1390,13 @@ Partial Class InvoiceSevenUserListControl
         DateLiteralDisplayField9.Text = "年"
         DateMonthDisplayField3.ShowLeadingZero = True
         DateLiteralDisplayField10.Text = "月"
-        Me.idt_ServiceMonth.DisplayFields.AddRange(New GrapeCity.Win.Editors.Fields.DateDisplayField() {DateLiteralDisplayField8, DateEraYearDisplayField8, DateLiteralDisplayField9, DateMonthDisplayField3, DateLiteralDisplayField10})
+        Me.idt_ServiceMonth.DisplayFields.AddRange(New GrapeCity.Win.Editors.Fields.DateDisplayField() {New GrapeCity.Win.Editors.Fields.DateEraDisplayField(), DateEraYearDisplayField8, DateLiteralDisplayField9, DateMonthDisplayField3, DateLiteralDisplayField10})
         Me.idt_ServiceMonth.DropDown.AllowDrop = False
         Me.idt_ServiceMonth.DropDownCalendar.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         DateLiteralField8.Text = "平成"
         DateLiteralField9.Text = "年"
         DateLiteralField10.Text = "月"
-        Me.idt_ServiceMonth.Fields.AddRange(New GrapeCity.Win.Editors.Fields.DateField() {DateLiteralField8, DateEraYearField7, DateLiteralField9, DateMonthField3, DateLiteralField10})
+        Me.idt_ServiceMonth.Fields.AddRange(New GrapeCity.Win.Editors.Fields.DateField() {New GrapeCity.Win.Editors.Fields.DateEraField(), DateEraYearField7, DateLiteralField9, DateMonthField3, DateLiteralField10})
         Me.idt_ServiceMonth.FlatStyle = GrapeCity.Win.Editors.FlatStyleEx.Standard
         Me.idt_ServiceMonth.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.idt_ServiceMonth.HighlightText = GrapeCity.Win.Editors.HighlightText.Field
