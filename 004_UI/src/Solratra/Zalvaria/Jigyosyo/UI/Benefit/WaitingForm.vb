@@ -18,16 +18,19 @@ Public Class WaitingForm
         ' Drawn at the 220x70 picture box size; the 10-wide pen straddles the edge, so about 5
         ' pixels show inside.
         gra.DrawRectangle(pen, 0, 0, 220, 70)
+        pen.Dispose()
 
         '外枠のサイズに合わせ色で塗りつぶす
         Dim b As New SolidBrush(Color.LightBlue)
         ' Inset 5 per side (5+210+5=220, 5+60+5=70) to fill within the border.
         gra.FillRectangle(b, 5, 5, 210, 60)
+        b.Dispose()
 
         'フォントの作成
         Dim f As New System.Drawing.Font("ＭＳ ゴシック", 11, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        gra.DrawString("データ取得中です。", f, New SolidBrush(Color.Black), 10, 15)
-        gra.DrawString("しばらくお待ちください。", f, New SolidBrush(Color.Black), 10, 35)
+        gra.DrawString("データ取得中です。", f, Brushes.Black, 10, 15)
+        gra.DrawString("しばらくお待ちください。", f, Brushes.Black, 10, 35)
+        f.Dispose()
 
     End Sub
 End Class
