@@ -82,7 +82,9 @@ Public Class BenefitPrintForm
     End Sub
 
     Private Sub btn_Select_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Select.Click
-        DoSelect()
+        If rdo_UnTransmission.Checked = True OrElse spr_HistoryList.SelectedRows.Count > 0 Then
+            DoSelect()
+        End If
     End Sub
 
     Private Sub DoSelect()
@@ -108,6 +110,9 @@ Public Class BenefitPrintForm
             ' busy. The worker closes the preview when it finishes, and that ends the ShowDialog
             ' call.
             Dim blThread As New System.Threading.Thread(AddressOf PrintReport)
+            ' The preview's window handle is created first so the worker always hands its
+            ' results to the UI thread.
+            Dim previewHandle As IntPtr = PrintPreviewForm.Handle
             blThread.Start()
             PrintPreviewForm.ShowDialog()
             Application.DoEvents()
