@@ -670,6 +670,7 @@ Namespace UI.Benefit
             form.SetServiceYmm(serviceYmm)
             form.SetSortItem(sort)
             form.ShowDialog(Me)
+            form.Dispose()
         End Sub
 #End Region
 
@@ -833,6 +834,7 @@ Namespace UI.Benefit
                 ' state without a message. Settei shows WKW092 in the same case.
                 If control.GetAvailableBenefitStyleInfo(idt_Date.DominicalDate).Count < 1 Then
                     SetControl(0)
+                    Hlp.SetFormHelp.SetFormHelp(Me, ToolStripMenuItem)
                     Exit Sub
                 End If
 
