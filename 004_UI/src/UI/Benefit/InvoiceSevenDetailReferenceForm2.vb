@@ -238,20 +238,21 @@ Public Class InvoiceSevenDetailReferenceForm2
         ' object yet and must return here.
         If listTo Is Nothing Then Return
 
-        ' Writing cells below raises CellValueChanged again, so the handler is detached here.
-        ' Every return after this line must re-attach it, or later count edits stop recalculating.
-        RemoveHandler Me.spr_Kinkyu.CellValueChanged, AddressOf Me.spr_Kinkyu_Change
         ' Column 4 holds comma-formatted text, so commas are stripped before CInt. For example,
         ' "1,234" becomes 1234.
         prevUnitage = CInt(StringConverter.Replace(Me.spr_Kinkyu.Rows(e.RowIndex).Cells(4).Value.ToString(), ",", ""))
         limitCount = CInt(StringConverter.Replace(Me.spr_Kinkyu.Rows(e.RowIndex).Cells(7).Value.ToString(), ",", ""))
 
-        If Me.spr_Kinkyu.Rows(e.RowIndex).Cells(e.ColumnIndex).Value Is Nothing Then
+        If Me.spr_Kinkyu.Rows(e.RowIndex).Cells(e.ColumnIndex).Value Is Nothing OrElse IsDBNull(Me.spr_Kinkyu.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
             newTime = 0
         Else
             newTime = CInt(StringConverter.Replace(Me.spr_Kinkyu.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString(), ",", ""))
 
         End If
+
+        ' Writing cells below raises CellValueChanged again, so the handler is detached here.
+        ' Every return after this line must re-attach it, or later count edits stop recalculating.
+        RemoveHandler Me.spr_Kinkyu.CellValueChanged, AddressOf Me.spr_Kinkyu_Change
 
         ' An empty or zero count is never accepted; the stored count is restored instead.
         If newTime = 0 Then
