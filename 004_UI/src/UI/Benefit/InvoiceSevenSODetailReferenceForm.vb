@@ -189,10 +189,14 @@ Public Class InvoiceSevenSODetailReferenceForm
                     userPublicExpense = DirectCast(listPublicExpense.Cast(Of Object)().Where(Function(obj As Object) DirectCast(obj, Business.Ledger.MUser.TO.UserPublicExpense).GetDefrayerNo.Equals(basicInfo.GetDefrayerNo1) _
                                                                                                 And DirectCast(obj, Business.Ledger.MUser.TO.UserPublicExpense).GetBeneficiaryNo.Equals(basicInfo.GetBeneficiaryNo1) _
                                                                                                 And DirectCast(obj, Business.Ledger.MUser.TO.UserPublicExpense).GetPublicExpense.GetLawNo.Equals(basicInfo.GetLawNo) _
-                                                                                                And DirectCast(obj, Business.Ledger.MUser.TO.UserPublicExpense).GetBenefitRate = basicInfo.GetBenefitRate).ToList()(0), Business.Ledger.MUser.TO.UserPublicExpense)
+                                                                                                And DirectCast(obj, Business.Ledger.MUser.TO.UserPublicExpense).GetBenefitRate = basicInfo.GetBenefitRate).FirstOrDefault(), Business.Ledger.MUser.TO.UserPublicExpense)
                     '公費情報を作成する
-                    Dim publicExpense As New Business.Invoice.TO.BasicPublicExpense(userPublicExpense.GetPublicExpense.GetLawNo, userPublicExpense.GetDefrayerNo, userPublicExpense.GetBeneficiaryNo, userPublicExpense.GetBenefitRate, userPublicExpense.GetOwnBurdenAmount)
-                    invoiceSevenSOBasicInfoSOConsult.AddBasicPublicExpense(publicExpense)
+                    If userPublicExpense IsNot Nothing Then
+                        Dim publicExpense As New Business.Invoice.TO.BasicPublicExpense(userPublicExpense.GetPublicExpense.GetLawNo, userPublicExpense.GetDefrayerNo, userPublicExpense.GetBeneficiaryNo, userPublicExpense.GetBenefitRate, userPublicExpense.GetOwnBurdenAmount)
+                        invoiceSevenSOBasicInfoSOConsult.AddBasicPublicExpense(publicExpense)
+                    Else
+                        invoiceSevenSOBasicInfoSOConsult.AddBasicPublicExpense(New Business.Invoice.TO.BasicPublicExpense("", "", "", 0, 0))
+                    End If
                     '連続帳票入力用のダミーデータを作成する
                     For i As Integer = 0 To 1
                         Dim publicExpense2 As New Business.Invoice.TO.BasicPublicExpense("", "", "", 0, 0)
@@ -246,8 +250,8 @@ Public Class InvoiceSevenSODetailReferenceForm
 
                     newData.SetRecapitulation(IIf(IsNothing(dataModel.Rows(i).Cells(8).Value), String.Empty, dataModel.Rows(i).Cells(8).Value).ToString)
 
-                    If IsNothing(dataModel.Rows(0).Cells(7).Value) = False Then
-                        Dim strHokenNo As String = dataModel.Rows(0).Cells(7).Value.ToString
+                    If IsNothing(dataModel.Rows(i).Cells(7).Value) = False Then
+                        Dim strHokenNo As String = dataModel.Rows(i).Cells(7).Value.ToString
                         If strHokenNo.Equals("") Or strHokenNo.Equals("000000") Then
                             newData.SetUserAddress("000000")
                         Else
@@ -257,7 +261,7 @@ Public Class InvoiceSevenSODetailReferenceForm
                         newData.SetUserAddress("000000")
                     End If
 
-                    consultDetailData.SetMemo(IIf(IsNothing(dataModel.Rows(i).Cells(9).Value), String.Empty, dataModel.Rows(i).Cells(9).Value).ToString)
+                    consultDetailData.SetMemo(IIf(IsNothing(dataModel.Rows(i).Cells(8).Value), String.Empty, dataModel.Rows(i).Cells(8).Value).ToString)
 
                     '生保給付保険の場合　利用者負担段階別　のチェック
                     If user.IsLifeInsurance And invoiceSevenSOBasicInfoSOConsult.GetLawNo(1).Equals("12") = True Then
@@ -835,7 +839,7 @@ Public Class InvoiceSevenSODetailReferenceForm
         Dim column As Integer = spr_ReferenceInvoiceSevenSO.CurrentCell.ColumnIndex
         ' The grid reuses one editing control across cells. Removing the handler before adding it
         ' keeps exactly one KeyPress subscription.
-        If column = 3 OrElse column = 8 Then
+        If column = 3 OrElse column = 5 OrElse column = 8 Then
             Dim edit As System.Windows.Forms.DataGridViewTextBoxEditingControl
             edit = DirectCast(e.Control, System.Windows.Forms.DataGridViewTextBoxEditingControl)
 
