@@ -384,7 +384,7 @@ Partial Public Class InvoiceSevenUserListControl
             End If
 
             ' isPrintFlagが"True"の場合は、条件に一致するサービス項目コードを表示します。
-            If isPrintFlag And (careService.GetCombType.Equals("1") Or careService.GetCombType.Equals("2")) Then
+            If isPrintFlag AndAlso careService IsNot Nothing AndAlso (careService.GetCombType.Equals("1") Or careService.GetCombType.Equals("2")) Then
                 Me.spr_AfterInvoiceSeven.Rows(Me.spr_AfterInvoiceSeven.RowCount - 1).Cells(3).Value = invoiceSevenInfoBasic.GetServiceCodeHyphen()
                 isPrintFlag = False
             End If
