@@ -32,6 +32,7 @@ Partial Public Class InvoiceSevenUserListControl
 
         '一覧のデータをコピー
         currentCelled = CInt(spr_BeforeInvoiceSeven.CurrentRow.Index)
+        Dim currentUser As Object = spr_BeforeInvoiceSeven.CurrentRow.Cells(7).Value
 
         Dim nameListEn As IList = New ArrayList
         Dim nameListJp As IList = New ArrayList
@@ -309,7 +310,14 @@ Partial Public Class InvoiceSevenUserListControl
 
             Next invoiceData
         End If
-        ' This restores the selection to the row index captured before sorting.
+        ' This restores the selection to the row that now holds the user selected before sorting.
+        For i As Integer = 0 To spr_BeforeInvoiceSeven.RowCount - 1
+            If (Object.ReferenceEquals(spr_BeforeInvoiceSeven.Rows(i).Cells(7).Value, currentUser)) Then
+                currentCelled = i
+                Exit For
+            End If
+        Next
+        spr_BeforeInvoiceSeven.CurrentCell = spr_BeforeInvoiceSeven.Rows(currentCelled).Cells(0)
         spr_BeforeInvoiceSeven.Rows(currentCelled).Selected = True
         spr_BeforeInvoiceSeven.Rows(currentCelled).Cells(0).Selected = True
         ' The grid-wide background is cleared so that only the per-row colours set below remain.
