@@ -435,6 +435,11 @@ Partial Public Class InvoiceSevenUserListControl
                 '退院時共同指導加算２回以上
                 lbl_TaiinKasan.Location = New System.Drawing.Point(5, 212)
                 lbl_TaiinKasanHints.Location = New System.Drawing.Point(114, 213)
+                check_TaiinKasan1.Location = New System.Drawing.Point(5, 238)
+                check_TaiinKasan2.Location = New System.Drawing.Point(84, 238)
+                check_TaiinKasan3.Location = New System.Drawing.Point(161, 239)
+                check_TaiinKasan4.Location = New System.Drawing.Point(245, 239)
+                check_TaiinKasan5.Location = New System.Drawing.Point(5, 255)
 
                 '事業所の値を引き継ぐ (btn_SetUser)
                 btn_SetUser.Location = New System.Drawing.Point(188, 268)
@@ -509,11 +514,17 @@ Partial Public Class InvoiceSevenUserListControl
                 icmb_Tercare.Location = New System.Drawing.Point(198, 212)
 
                 '退院時共同指導加算２回以上
-                lbl_TaiinKasan.Location = New System.Drawing.Point(5, 212)
-                lbl_TaiinKasanHints.Location = New System.Drawing.Point(114, 213)
+                lbl_TaiinKasan.Location = New System.Drawing.Point(5, 234)
+                lbl_TaiinKasanHints.Location = New System.Drawing.Point(114, 235)
+                icmb_TaiinKasan.Location = New System.Drawing.Point(198, 235)
+                check_TaiinKasan1.Location = New System.Drawing.Point(5, 260)
+                check_TaiinKasan2.Location = New System.Drawing.Point(84, 260)
+                check_TaiinKasan3.Location = New System.Drawing.Point(161, 261)
+                check_TaiinKasan4.Location = New System.Drawing.Point(245, 261)
+                check_TaiinKasan5.Location = New System.Drawing.Point(5, 277)
 
                 '事業所の値を引き継ぐ (btn_SetUser)
-                btn_SetUser.Location = New System.Drawing.Point(188, 268)
+                btn_SetUser.Location = New System.Drawing.Point(188, 290)
 
                 icmd_Syogukaizen.Enabled = False
 
