@@ -25,8 +25,13 @@ Namespace UI.Benefit
 
             Dim drawFont = New System.Drawing.Font("ＭＳ ゴシック", 11, FontStyle.Regular, GraphicsUnit.Point, CType(128, Byte))
             'データ取得中です。しばらくお待ちください。
-            e.Graphics.DrawString("データ取得中です。", drawFont, New SolidBrush(Color.Black), PANEL_BORDER, 15)
-            e.Graphics.DrawString("しばらくお待ちください。", drawFont, New SolidBrush(Color.Black), PANEL_BORDER, 35)
+            Dim textBrush As New SolidBrush(Color.Black)
+            e.Graphics.DrawString("データ取得中です。", drawFont, textBrush, PANEL_BORDER, 15)
+            e.Graphics.DrawString("しばらくお待ちください。", drawFont, textBrush, PANEL_BORDER, 35)
+            textBrush.Dispose()
+            drawFont.Dispose()
+            paticularBrush.Dispose()
+            flameBrush.Dispose()
         End Sub
 
     End Class
