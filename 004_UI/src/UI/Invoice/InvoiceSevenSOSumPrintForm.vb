@@ -311,10 +311,10 @@ Public Class InvoiceSevenSOSumPrintForm
 
             Try
                 ' The residence list is read through the concrete StyleInvoiceSevenSO type; when
-                ' the cast or call throws, the list keeps its earlier value.
+                ' the cast or call throws, an empty list is counted instead.
                 residenceDetailList = DirectCast(style, Business.Benefit.StyleInvoiceSevenSO).GetResidenceDetailInfoList()
             Catch ex As System.Exception
-
+                residenceDetailList = New System.Collections.ArrayList
             End Try
 
             '共通詳細の行数を取得しカウントをとる
