@@ -118,6 +118,7 @@ Public Class InvoiceSevenSumPrintForm
 
             ''サービス提項目により、並び変える
             For Each target As IStyleInvoiceSeven2 In listTmp2
+                Dim inserted As Boolean = False
                 For indexTmp As Integer = 0 To listTmp.Count - 1
                     Dim targetTmp As IStyleInvoiceSeven2 = listTmp(indexTmp)
                     ' An entry followed by another entry of the same invoice group is skipped, so
@@ -148,12 +149,25 @@ Public Class InvoiceSevenSumPrintForm
                         ' earlier now matches the group's fields, so later entries without a
                         ' reading land behind it and keep their sorted order.
                         listTmp.Insert(indexTmp + 1, target)
+                        inserted = True
                         ' Exit For is required because the For bound was fixed before the insert
                         ' and the list has shifted.
                         Exit For
                     End If
 
                 Next
+
+                ' A group with no entry in the list gets this entry placed in key order.
+                If Not inserted Then
+                    Dim pos As Integer = listTmp.Count
+                    For indexTmp As Integer = 0 To listTmp.Count - 1
+                        If dataList.IndexOfValue(listTmp(indexTmp)) > dataList.IndexOfValue(target) Then
+                            pos = indexTmp
+                            Exit For
+                        End If
+                    Next
+                    listTmp.Insert(pos, target)
+                End If
             Next
 
             reportPrint.ReportPrint(listTmp)
