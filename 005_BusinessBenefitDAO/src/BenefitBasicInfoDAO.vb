@@ -120,13 +120,16 @@ Public Class BenefitBasicInfoDAO
             ' exists.
             Dim basicInfo As BenefitBasicInfo = Nothing
             Dim dr As IDataReader = command.ExecuteReader
-            While dr.Read
-                ' Only the first row is used. The six keys are expected to identify at most
-                ' one record, and any further rows are ignored.
-                basicInfo = Me.AssembleBasicInfo(dr)
-                Exit While
-            End While
-            dr.Close()
+            Try
+                While dr.Read
+                    ' Only the first row is used. The six keys are expected to identify at most
+                    ' one record, and any further rows are ignored.
+                    basicInfo = Me.AssembleBasicInfo(dr)
+                    Exit While
+                End While
+            Finally
+                dr.Close()
+            End Try
 
             Return basicInfo
         Catch ex As System.Data.OleDb.OleDbException
@@ -159,11 +162,14 @@ Public Class BenefitBasicInfoDAO
 
             Dim basicInfo As BenefitBasicInfo = Nothing
             Dim dr As IDataReader = command.ExecuteReader
-            While dr.Read
-                basicInfo = Me.AssembleBasicInfo(dr)
-                Exit While
-            End While
-            dr.Close()
+            Try
+                While dr.Read
+                    basicInfo = Me.AssembleBasicInfo(dr)
+                    Exit While
+                End While
+            Finally
+                dr.Close()
+            End Try
 
             Return basicInfo
         Catch ex As System.Data.OleDb.OleDbException
