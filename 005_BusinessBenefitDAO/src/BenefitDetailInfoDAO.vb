@@ -442,8 +442,8 @@ Public Class BenefitDetailInfoDAO
 
         '詳細ヘッダー情報
         Dim detailInfoTO As BenefitDetailInfo = Nothing
-        ' A BusinessException here is swallowed. If the constructor threw, Nothing is returned; if
-        ' a later setter threw, the object is returned with only the fields set before it.
+        ' A BusinessException here is swallowed. Whether the constructor or a later setter threw,
+        ' Nothing is returned.
         Try
 
             ' Unlike the display and reference forms, there is no fallback for a rejected office,
@@ -463,7 +463,7 @@ Public Class BenefitDetailInfoDAO
             End If
 
         Catch ex As BusinessException
-
+            detailInfoTO = Nothing
         End Try
 
         Return detailInfoTO
