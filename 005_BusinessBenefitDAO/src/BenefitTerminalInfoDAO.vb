@@ -175,7 +175,7 @@ Public Class BenefitTerminalInfoDAO
 
         Dim cmd As System.Data.IDbCommand
         Dim terminal As BenefitTerminalInfo
-        Dim reader As System.Data.IDataReader
+        Dim reader As System.Data.IDataReader = Nothing
 
         ' SQL生成
         sql = CreateFindTerminalSql()
@@ -210,6 +210,12 @@ Public Class BenefitTerminalInfoDAO
             ' SQL実行例外処理
             Call LogUtil.WriteLog(ex, sql, Nothing)
             Throw New DAOException(UIMessageResource.GetInstance().GetUIMessage("EKD002").GetMessage(), ex)
+
+        Finally
+
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then
+                reader.Close()
+            End If
 
         End Try
 
