@@ -46,11 +46,14 @@ Public Class InvoiceSevenInfoDAO
             Dim basicInfo As InvoiceSevenBasicInfo2 = Nothing
             Dim list As New ArrayList
             Dim dataReader As IDataReader = command.ExecuteReader()
-            While dataReader.Read()
-                basicInfo = AssembleBasicInfo2(dataReader)
-                list.Add(basicInfo)
-            End While
-            dataReader.Close()
+            Try
+                While dataReader.Read()
+                    basicInfo = AssembleBasicInfo2(dataReader)
+                    list.Add(basicInfo)
+                End While
+            Finally
+                dataReader.Close()
+            End Try
             Return list
         Catch ex As OleDbException
             LogUtil.WriteLog(ex, sqlString, Nothing)
