@@ -1031,7 +1031,7 @@ Public Class ClaimYearDAO
         ' own insured-number and insurer-number placeholders, so this pair is added again and
         ' again in placeholder order. Binding is by position, so the repeated names do not
         ' matter.
-        For index As Integer = 0 To sqls.Count
+        For index As Integer = 0 To sqls.Count - 1
 
             cmd.Parameters.Add(New OleDbParameter("DB_HHS_BAN", user.GetInsuredNo()))
             cmd.Parameters.Add(New OleDbParameter("DB_PWI_BAN", user.GetInsuranceNo()))
@@ -1063,6 +1063,7 @@ Public Class ClaimYearDAO
             detaReaderSel.Close()
         End While
         dataReader.Close()
+        con.Close()
         ' The deletes run inside tx, in the order CreateDeleteBusinessDataByUserSql lists the
         ' tables. If any statement fails, it is logged and a DAOException is thrown.
         ' Statements already executed stay in tx, and the caller that owns tx commits or rolls
@@ -1110,12 +1111,13 @@ Public Class ClaimYearDAO
         ' The T3INF01 row is deleted only when the count is zero or no row comes back.
         ' Identification numbers other than 7111, 7113 and 8121 are passed over unchanged.
         Dim cmd As IDbCommand
-        Dim con As IDbConnection = ConnectionFactory.GetOpenConnection()
+        Dim con As IDbConnection = tx.Connection
         For Each sendFile As Ledger.MUser.TO.UserDelete In selectSendFileList
             If sendFile.GetIdentificationNo.Equals("7111") Or sendFile.GetIdentificationNo.Equals("7113") Then
                 cmd = con.CreateCommand()
                 cmd.CommandText = CreateSelectBasicForUserDeletesql(sendFile)
                 cmd.Connection = con
+                cmd.Transaction = tx
                 ' 7111 and 7113 bind the same three keys. Their SQL differs only in the style
                 ' filter that CreateSelectBasicForUserDeletesql appends.
                 If sendFile.GetIdentificationNo.Equals("7111") Then
@@ -1135,6 +1137,7 @@ Public Class ClaimYearDAO
                     cmd = con.CreateCommand()
                     cmd.CommandText = CreateDeleteSendFileForUserDeletesql()
                     cmd.Connection = con
+                    cmd.Transaction = tx
                     cmd.Parameters.Add(New OleDbParameter("DB_JGS_BAN", sendFile.GetOfficeNo()))
                     ' The delete key includes the identification number. A 7111 record and a
                     ' 7113 record under the same office, month and sequence are therefore
@@ -1144,10 +1147,12 @@ Public Class ClaimYearDAO
                     cmd.Parameters.Add(New OleDbParameter("DB_SKYYMMJUN_BAN", sendFile.GetClaimNo()))
                     cmd.ExecuteNonQuery()
                 End If
+                dataReader.Close()
             ElseIf sendFile.GetIdentificationNo.Equals("8121") Then
                 cmd = con.CreateCommand()
                 cmd.CommandText = CreateSelectBenefitForUserDeletesql()
                 cmd.Connection = con
+                cmd.Transaction = tx
                 ' Benefit rows are matched on DB_KYTCASJGS_BAN and DB_SVSTSY_YMM against the
                 ' send record's office and month, the same columns CreateFindByBenefitSql
                 ' joins on.
@@ -1162,12 +1167,14 @@ Public Class ClaimYearDAO
                     cmd = con.CreateCommand()
                     cmd.CommandText = CreateDeleteSendFileForUserDeletesql()
                     cmd.Connection = con
+                    cmd.Transaction = tx
                     cmd.Parameters.Add(New OleDbParameter("DB_JGS_BAN", sendFile.GetOfficeNo()))
                     cmd.Parameters.Add(New OleDbParameter("DB_KKNJHOSKB_BAN", sendFile.GetIdentificationNo()))
                     cmd.Parameters.Add(New OleDbParameter("DB_TSY_YMM", sendFile.GetServiceMonth()))
                     cmd.Parameters.Add(New OleDbParameter("DB_SKYYMMJUN_BAN", sendFile.GetClaimNo()))
                     cmd.ExecuteNonQuery()
                 End If
+                dataReader.Close()
             End If
         Next
     End Sub
@@ -2672,16 +2679,16 @@ Public Class ClaimYearDAO
     Public Sub SetFindByUntransmissionParameter2(ByRef command As System.Data.IDbCommand, ByVal officeservicestyle As Ledger.MOffice.TO.OfficeServiceStyle, ByVal code As String, ByVal infoFlag As String)
 
         command.Parameters.Clear()
+        ' The service-kind placeholder sits in the JOIN, before the WHERE placeholders.
+        Select Case infoFlag
+            Case "1"
+                command.Parameters.Add(New OleDbParameter("MEI.DB_SVSSYU_COD", officeservicestyle.GetServiceKind))
+        End Select
         ' The name includes a trailing space. Binding is by position, so only the order of
         ' these values counts.
         command.Parameters.Add(New OleDbParameter("INF.DB_JGS_BAN ", officeservicestyle.GetOfficeNo))
         command.Parameters.Add(New OleDbParameter("INF.DB_SKY_YMM", "999999"))
         command.Parameters.Add(New OleDbParameter("INF.DB_KKNJHOSKB_BAN", code))
-
-        Select Case infoFlag
-            Case "1"
-                command.Parameters.Add(New OleDbParameter("MEI.DB_SVSSYU_COD", officeservicestyle.GetServiceKind))
-        End Select
 
     End Sub
 
