@@ -702,7 +702,7 @@ Public Class InvoiceSevenSODetailReferenceForm
                         End If
 
                         Dim unitPrice As Integer = consult.GetUnitage()
-                        Dim unitageTotal As Integer = basicInfo.GetJigyoUnitPrice()
+                        Dim unitageTotal As Integer = consult.GetUnitagePrice()
                         Dim bfTimes As Integer = consult.GetTimes()
                         Dim bfPubTimes2 As Integer = consult.GetPubTimes()
                         Dim bfServiceUnit As Integer = consult.GetServiceUnitage()
