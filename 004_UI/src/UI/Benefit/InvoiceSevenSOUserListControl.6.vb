@@ -629,9 +629,9 @@ Partial Public Class InvoiceSevenSOUserListControl
                     ReferenceModeClose()
                 Else
 
-                    Dim isoController As New Controller.Benefit.InvoiceSevenController
+                    Dim isoController As New Controller.Benefit.InvoiceSevenSOController
                     '初期入力時に作成した給付年月情報を削除する
-                    isoController.DeleteUnnecessaryClaimYears()
+                    isoController.DeleteUnnecessaryClaimYears(Me.deletedList)
 
 
                 End If
