@@ -556,6 +556,7 @@ Partial Public Class InvoiceSevenSOUserListControl
         invoiceSevenSOSumPrintForm.SetSortItem(sortItem)
         invoiceSevenSOSumPrintForm.SetDataModel(Me.spr_AfterInvoiceSevenSO)
         invoiceSevenSOSumPrintForm.ShowDialog(Me)
+        invoiceSevenSOSumPrintForm.Dispose()
 
     End Sub
 #End Region

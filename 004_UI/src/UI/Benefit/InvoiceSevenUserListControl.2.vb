@@ -123,6 +123,7 @@ Namespace UI.Benefit
                     frm.SetDataModel(spr_AfterInvoiceSeven)
                     frm.SetOfferService(offerService)
                     frm.ShowDialog(Me)
+                    frm.Dispose()
 
                 Case 12 'ヘルプ
                     UI.Hlp.SetFormHelp.DoManual("InvoiceSevenUserListControl")
