@@ -18,9 +18,10 @@ Partial Public Class InvoiceSevenSOUserListControl
             Dim bank As IList = New ArrayList
             Dim selectRow As Integer = 0
 
-            ' The selected position is kept by index. After the sort the same index is selected
-            ' again, which may now hold a different user.
+            ' The selected user is kept, and after the sort the row that now holds that user is
+            ' selected again.
             selectRow = spr_BeforeInvoiceSevenSO.CurrentRow.Index
+            Dim selectUser As Object = spr_BeforeInvoiceSevenSO.CurrentRow.Cells(6).Value
             Dim bankSortList As IList = New ArrayList
             Dim cigarSortList As IList = New ArrayList
             Dim nonFurFuriList As IList = New ArrayList
@@ -156,7 +157,15 @@ Partial Public Class InvoiceSevenSOUserListControl
                 Next
             End If
 
+            For i As Integer = 0 To Me.spr_BeforeInvoiceSevenSO.RowCount - 1
+                If Object.ReferenceEquals(Me.spr_BeforeInvoiceSevenSO.Rows(i).Cells(6).Value, selectUser) Then
+                    selectRow = i
+                    Exit For
+                End If
+            Next
+
             'セルとスプレッドシートの色設定を戻す
+            Me.spr_BeforeInvoiceSevenSO.CurrentCell = Me.spr_BeforeInvoiceSevenSO.Rows(selectRow).Cells(0)
             Me.spr_BeforeInvoiceSevenSO.Rows(selectRow).Selected = True
             Me.spr_BeforeInvoiceSevenSO.Rows(selectRow).Cells(0).Selected = True
             ' New Color is Color.Empty, which clears the grid-wide back colour before the rows are
