@@ -1393,13 +1393,13 @@ Partial Class InvoiceSevenSOUserListControl
         DateLiteralDisplayField2.Text = "年"
         DateMonthDisplayField1.ShowLeadingZero = True
         DateLiteralDisplayField3.Text = "月"
-        Me.idt_ServiceMonth.DisplayFields.AddRange(New GrapeCity.Win.Editors.Fields.DateDisplayField() {DateLiteralDisplayField1, DateEraYearDisplayField1, DateLiteralDisplayField2, DateMonthDisplayField1, DateLiteralDisplayField3})
+        Me.idt_ServiceMonth.DisplayFields.AddRange(New GrapeCity.Win.Editors.Fields.DateDisplayField() {New GrapeCity.Win.Editors.Fields.DateEraDisplayField(), DateEraYearDisplayField1, DateLiteralDisplayField2, DateMonthDisplayField1, DateLiteralDisplayField3})
         Me.idt_ServiceMonth.DropDown.AllowDrop = False
         Me.idt_ServiceMonth.DropDownCalendar.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         DateLiteralField1.Text = "平成"
         DateLiteralField2.Text = "年"
         DateLiteralField3.Text = "月"
-        Me.idt_ServiceMonth.Fields.AddRange(New GrapeCity.Win.Editors.Fields.DateField() {DateLiteralField1, DateEraYearField1, DateLiteralField2, DateMonthField1, DateLiteralField3})
+        Me.idt_ServiceMonth.Fields.AddRange(New GrapeCity.Win.Editors.Fields.DateField() {New GrapeCity.Win.Editors.Fields.DateEraField(), DateEraYearField1, DateLiteralField2, DateMonthField1, DateLiteralField3})
         Me.idt_ServiceMonth.FlatStyle = GrapeCity.Win.Editors.FlatStyleEx.Standard
         Me.idt_ServiceMonth.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.idt_ServiceMonth.HighlightText = GrapeCity.Win.Editors.HighlightText.All
