@@ -120,21 +120,30 @@ Public Class InvoiceSevenSOTests
 
     <Fact>
     Public Sub DetailReferenceSavesTheEditedRemarks()
-        CreateFor("202409", "0000000003")
-        ' 詳細情報確認: 回数 2 は上限（1回）を超えて WKN042 で戻り、摘要は保存される
-        answers.[On](Of InvoiceSevenSODetailReferenceForm)(
-            Sub(dialog)
-                Dim lines As DataGridView = Member(Of DataGridView)(dialog, "spr_ReferenceInvoiceSevenSO")
-                lines.Rows(0).Cells(3).Value = 2
-                lines.Rows(0).Cells(8).Value = "memo1"
-                Invoke(dialog, "btn_Commit_Click", Nothing, EventArgs.Empty)
-            End Sub)
-        Handler("btn_Reference_Click")
+        ' 保存した公費の受給者番号が後で台帳で変わると保存済の請求と合わず、公費の欄を空けて保存する
+        TestDb.Execute("INSERT INTO T2RYS06 (DB_SEQ_BAN, DB_HBT_BAN, DB_FTS_BAN, DB_JKS_BAN, DB_KYF_PER, DB_HNFTN_GAK, DB_TKYSTA_YMD, DB_TKYEND_YMD) VALUES (3, '12', '12131029', '7654321', 100, 0, '20240401', '20270331')")
+        Try
+            CreateFor("202409", "0000000003")
+            answers.[On](Of InvoiceSevenSODetailReferenceForm)(Sub(dialog) Invoke(dialog, "btn_Commit_Click", Nothing, EventArgs.Empty))
+            Handler("btn_Reference_Click")
+            TestDb.Execute("UPDATE T2RYS06 SET DB_JKS_BAN = '7654322' WHERE DB_SEQ_BAN = 3")
+            ' 詳細情報確認: 回数 2 は上限（1回）を超えて WKN042 で戻り、摘要は保存される
+            answers.[On](Of InvoiceSevenSODetailReferenceForm)(
+                Sub(dialog)
+                    Dim lines As DataGridView = Member(Of DataGridView)(dialog, "spr_ReferenceInvoiceSevenSO")
+                    lines.Rows(0).Cells(3).Value = 2
+                    lines.Rows(0).Cells(8).Value = "memo1"
+                    Invoke(dialog, "btn_Commit_Click", Nothing, EventArgs.Empty)
+                End Sub)
+            Handler("btn_Reference_Click")
 
-        Assert.Equal(New String() {"WKN042"}, answers.Codes.ToArray())
-        Assert.Equal(1, TestDb.Count("SELECT COUNT(*) FROM T3MEI01 WHERE DB_SVSTKY_YMM = ? AND DB_HHS_BAN = '0000000003' AND DB_SUM_MEM = 'memo1' AND DB_DAYKAI_SUU = 1 AND DB_SVS_TNI = 442", "202409"))
-        Assert.Equal(1, TestDb.Count("SELECT COUNT(*) FROM T3SYU01 WHERE DB_SVSTKY_YMM = ? AND DB_HHS_BAN = '0000000003' AND DB_HKNSKY_GAK = 4420", "202409"))
-        Assert.Equal(442, CInt(Grid("spr_AfterInvoiceSevenSO").Rows(0).Cells(4).Value))
+            Assert.Equal(New String() {"WKN042"}, answers.Codes.ToArray())
+            Assert.Equal(1, TestDb.Count("SELECT COUNT(*) FROM T3MEI01 WHERE DB_SVSTKY_YMM = ? AND DB_HHS_BAN = '0000000003' AND DB_SUM_MEM = 'memo1' AND DB_DAYKAI_SUU = 1 AND DB_SVS_TNI = 442", "202409"))
+            Assert.Equal(1, TestDb.Count("SELECT COUNT(*) FROM T3SYU01 WHERE DB_SVSTKY_YMM = ? AND DB_HHS_BAN = '0000000003' AND DB_HKNSKY_GAK = 4420", "202409"))
+            Assert.Equal(442, CInt(Grid("spr_AfterInvoiceSevenSO").Rows(0).Cells(4).Value))
+        Finally
+            TestDb.Execute("DELETE FROM T2RYS06 WHERE DB_SEQ_BAN = 3")
+        End Try
     End Sub
 
     <Fact>

@@ -315,6 +315,9 @@ Public Class InvoiceSevenTests
             SelectResult(screen, "0000000003")
             WithDialogs(Sub() Handler(screen, "btn_Reference_Click"),
                         Function(f)
+                            ' 消した回数（DBNull）は元の回数に戻る
+                            Grid(f, "spr_Kinkyu").Rows(0).Cells(3).Value = DBNull.Value
+                            Assert.Equal(1, CInt(Grid(f, "spr_Kinkyu").Rows(0).Cells(3).Value))
                             Grid(f, "spr_Kinkyu").Rows(0).Cells(5).Value = "AB12"
                             Handler(f, "btn_Commit_Click")
                             Return True
@@ -416,6 +419,29 @@ Public Class InvoiceSevenTests
     End Sub
 
     <Fact>
+    Public Sub BatchPrintByReadingKeepsFormsOfUsersWithoutAReading()
+        ' 読みの無い利用者（鈴木、保険者 131029）だけの請求も、読みの順の一括印刷に出る
+        Dim folder As String = PrintFolder()
+        TestDb.Execute("UPDATE T2RYS01 SET DB_FGN_KNA = '' WHERE DB_SEQ_BAN = 3")
+        Dim screen As InvoiceSevenUserListControl = Open("46", "202506")
+        Try
+            SetConditions(screen)
+            Create(screen, "0000000003", "0000000006")
+            WithDialogs(Sub() ToolBar(screen, "tlb_btn_BatchPrint"),
+                        Function(f)
+                            Handler(f, "btn_Print_Select_Click")
+                            Return True
+                        End Function)
+            Assert.Equal(2, Directory.GetFiles(folder).Length)
+        Finally
+            screen.Dispose()
+            TestDb.Execute("UPDATE T2RYS01 SET DB_FGN_KNA = 'ｽｽﾞｷ ｲﾁﾛｳ' WHERE DB_SEQ_BAN = 3")
+            Environment.SetEnvironmentVariable("CAREBILLING_PRINT", Nothing)
+            If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub HistoryReopensTheCreatedFormsOfItsOwnKind()
         ' 同じ月に様式第七（43）も作成しておく：様式第七の二の参照には出ない
         Dim nursing As InvoiceSevenUserListControl = Open("43", "202511")
@@ -489,6 +515,11 @@ Public Class InvoiceSevenTests
         Dim screen As InvoiceSevenUserListControl = Open("43", "202510")
         Try
             SetConditions(screen)
+            ' 作成対象一覧を氏名で並べ替えても、選んでいた利用者が選ばれたまま
+            Dim before As DataGridView = Grid(screen, "spr_BeforeInvoiceSeven")
+            SelectRow(before, RowOf(before, 2, "0000000005"))
+            screen.GetType().GetMethod("spr_BeforeInvoiceSeven_ColumnHeaderMouseClick", Flags).Invoke(screen, New Object() {Nothing, New DataGridViewCellMouseEventArgs(1, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+            Assert.Equal("0000000005", CStr(before.SelectedRows(0).Cells(2).Value))
             InputCareManager(screen, "0000000001", "12345678")
             InputCareManager(screen, "0000000005", "12345678")
             Create(screen, "0000000001", "0000000005")
