@@ -701,8 +701,8 @@ Public Class InvoiceSevenSODetailReferenceForm
                             Exit Sub
                         End If
 
-                        Dim unitPrice As Integer = consult.GetUnitage()
-                        Dim unitageTotal As Integer = consult.GetUnitagePrice()
+                        Dim unitage As Integer = consult.GetUnitage()
+                        Dim unitagePrice As Integer = consult.GetUnitagePrice()
                         Dim bfTimes As Integer = consult.GetTimes()
                         Dim bfPubTimes2 As Integer = consult.GetPubTimes()
                         Dim bfServiceUnit As Integer = consult.GetServiceUnitage()
@@ -711,7 +711,7 @@ Public Class InvoiceSevenSODetailReferenceForm
                         ' (service minus public) come out and the new ones go in. Example: unitage
                         ' 100, times 4→5, public times 1→1 gives 300 out and 400 in, so the total
                         ' rises by 100.
-                        Dim afJigyoServiceUnitCount As Integer = basicInfo.GetJigyoServiceUnitCount - (bfServiceUnit - bfPubUnit) + (unitPrice * tmpTimes - unitPrice * tmpPubTimes)
+                        Dim afJigyoServiceUnitCount As Integer = basicInfo.GetJigyoServiceUnitCount - (bfServiceUnit - bfPubUnit) + (unitage * tmpTimes - unitage * tmpPubTimes)
                         basicInfo.SetJigyoServiceUnitCount(afJigyoServiceUnitCount)
                         If basicInfo.GetJigyoServiceUnitCount() = 0 Then
                             ied_jigyo_serviceUnitCount.Text = ""
@@ -720,7 +720,7 @@ Public Class InvoiceSevenSODetailReferenceForm
                         End If
 
                         ' 事業分請求額
-                        Dim afJigyoRequest As Integer = basicInfo.GetJigyoRequest() + ((unitPrice * (tmpTimes - tmpPubTimes) - (unitPrice * bfTimes - bfPubUnit)) * unitageTotal)
+                        Dim afJigyoRequest As Integer = basicInfo.GetJigyoRequest() + ((unitage * (tmpTimes - tmpPubTimes) - (unitage * bfTimes - bfPubUnit)) * unitagePrice)
                         basicInfo.SetJigyoRequest(afJigyoRequest)
                         If afJigyoRequest = 0 Then
                             ied_jigyo_request.Text = ""
@@ -730,7 +730,7 @@ Public Class InvoiceSevenSODetailReferenceForm
                             ied_jigyo_request.Text = StringConverter.ToCommaEditZeroToZero(CLng(Math.Ceiling(basicInfo.GetJigyoRequest * 0.01)))
                         End If
 
-                        Dim afPublicServiceUnitCount As Integer = basicInfo.GetPublicServiceUnitCount - bfPubUnit + (tmpPubTimes * unitPrice)
+                        Dim afPublicServiceUnitCount As Integer = basicInfo.GetPublicServiceUnitCount - bfPubUnit + (tmpPubTimes * unitage)
                         basicInfo.SetPublicServiceUnitCount(afPublicServiceUnitCount)
                         If basicInfo.GetPublicServiceUnitCount() = 0 Then
                             ied_public_serviceUnitCount.Text = ""
@@ -749,12 +749,12 @@ Public Class InvoiceSevenSODetailReferenceForm
                         End If
 
                         Dim sumService As Integer = 0
-                        sumService = tmpTimes * unitPrice
+                        sumService = tmpTimes * unitage
                         ' Service units are recomputed as count × unitage. Example: 5 × 100 = 500.
                         dataGridView.Rows(e.RowIndex).Cells(4).Value = StringConverter.ToCommaEditZeroToZero(sumService)
 
                         Dim pubUnit As Integer = 0
-                        pubUnit = tmpPubTimes * unitPrice
+                        pubUnit = tmpPubTimes * unitage
                         dataGridView.Rows(e.RowIndex).Cells(6).Value = StringConverter.ToCommaEditZeroToZero(pubUnit)
 
                         ' The consult object is updated only after all checks pass, so a rejected

@@ -14,20 +14,20 @@ Partial Public Class InvoiceSevenSOUserListControl
     Private Sub spr_BeforeInvoiceSevenSO_ColumnHeaderMouseClick(ByVal sender As System.Object, ByVal e As DataGridViewCellMouseEventArgs) Handles spr_BeforeInvoiceSevenSO.ColumnHeaderMouseClick
         ' Nothing happens on an empty grid or on a click on the check-box column 0.
         If Me.spr_BeforeInvoiceSevenSO.RowCount <> 0 AndAlso Not e.ColumnIndex = 0 Then
-            Dim cigarList As IList = New ArrayList
-            Dim bank As IList = New ArrayList
+            Dim sortedList As IList = New ArrayList
+            Dim rowList As IList = New ArrayList
             Dim selectRow As Integer = 0
 
             ' The selected user is kept, and after the sort the row that now holds that user is
             ' selected again.
             selectRow = spr_BeforeInvoiceSevenSO.CurrentRow.Index
             Dim selectUser As Object = spr_BeforeInvoiceSevenSO.CurrentRow.Cells(6).Value
-            Dim bankSortList As IList = New ArrayList
-            Dim cigarSortList As IList = New ArrayList
-            Dim nonFurFuriList As IList = New ArrayList
-            Dim furFuriList As IList = New ArrayList
-            Dim nonFurFuriList1 As IList = New ArrayList
-            Dim furFuriList1 As IList = New ArrayList
+            Dim readingList As IList = New ArrayList
+            Dim blankReadingList As IList = New ArrayList
+            Dim careStateList As IList = New ArrayList
+            Dim blankCareStateList As IList = New ArrayList
+            Dim insurerList As IList = New ArrayList
+            Dim blankInsurerList As IList = New ArrayList
 
             ' Every row is copied out first, because the sorted data is written back into the same
             ' rows. Cells 1 to 5 and 7 must hold a value, since ToString on Nothing throws.
@@ -41,7 +41,7 @@ Partial Public Class InvoiceSevenSOUserListControl
                 invoiceSevenSO.SetHokensyaNo(Me.spr_BeforeInvoiceSevenSO.Rows(i).Cells(5).Value.ToString())
                 invoiceSevenSO.SetUser(CType(Me.spr_BeforeInvoiceSevenSO.Rows(i).Cells(6).Value, InvoiceSevenSOCreationUser))
                 invoiceSevenSO.SetHurigana(Me.spr_BeforeInvoiceSevenSO.Rows(i).Cells(7).Value.ToString())
-                bank.Add(invoiceSevenSO)
+                rowList.Add(invoiceSevenSO)
             Next
 
             ' A new column always sorts ascending. Further clicks on the same column alternate, so
@@ -51,32 +51,32 @@ Partial Public Class InvoiceSevenSOUserListControl
                 If e.ColumnIndex = 1 Then
                     ' The name column is ordered by the reading in cell 7, not by the displayed
                     ' name. Rows with a blank reading are appended after the sorted ones.
-                    bankSortList = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where Not wbank.GetHurigana().Equals(String.Empty) Order By wbank.GetHurigana()).ToList()
+                    readingList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where Not entry.GetHurigana().Equals(String.Empty) Order By entry.GetHurigana()).ToList()
                     ' All keys here are blank, so the Order By only keeps the blank rows in their
                     ' current grid order.
-                    cigarSortList = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where wbank.GetHurigana().Equals(String.Empty) Order By wbank.GetHurigana()).ToList()
-                    For Each wbank As InvoiceSevenSO In cigarSortList
-                        bankSortList.Add(wbank)
+                    blankReadingList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where entry.GetHurigana().Equals(String.Empty) Order By entry.GetHurigana()).ToList()
+                    For Each entry As InvoiceSevenSO In blankReadingList
+                        readingList.Add(entry)
                     Next
-                    cigarList = bankSortList
+                    sortedList = readingList
                 ElseIf e.ColumnIndex = 4 Then
                     ' For example, the values "B", "", "A" give "A", "B", "" when ascending and
                     ' "B", "A", "" when descending.
-                    nonFurFuriList = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where Not wbank.GetCareStateKaindName().Equals(String.Empty) Order By wbank.GetCareStateKaindName()).ToList()
-                    furFuriList = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where wbank.GetCareStateKaindName().Equals(String.Empty) Order By wbank.GetCareStateKaindName()).ToList()
-                    For Each wbank As InvoiceSevenSO In furFuriList
-                        nonFurFuriList.Add(wbank)
+                    careStateList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where Not entry.GetCareStateKaindName().Equals(String.Empty) Order By entry.GetCareStateKaindName()).ToList()
+                    blankCareStateList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where entry.GetCareStateKaindName().Equals(String.Empty) Order By entry.GetCareStateKaindName()).ToList()
+                    For Each entry As InvoiceSevenSO In blankCareStateList
+                        careStateList.Add(entry)
                     Next
-                    cigarList = nonFurFuriList
+                    sortedList = careStateList
                 ElseIf e.ColumnIndex = 5 Then
-                    nonFurFuriList1 = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where Not wbank.GetHokensyaNo().Equals(String.Empty) Order By wbank.GetHokensyaNo()).ToList()
-                    furFuriList1 = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where wbank.GetHokensyaNo().Equals(String.Empty) Order By wbank.GetHokensyaNo()).ToList()
-                    For Each wbank As InvoiceSevenSO In furFuriList1
-                        nonFurFuriList1.Add(wbank)
+                    insurerList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where Not entry.GetHokensyaNo().Equals(String.Empty) Order By entry.GetHokensyaNo()).ToList()
+                    blankInsurerList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where entry.GetHokensyaNo().Equals(String.Empty) Order By entry.GetHokensyaNo()).ToList()
+                    For Each entry As InvoiceSevenSO In blankInsurerList
+                        insurerList.Add(entry)
                     Next
-                    cigarList = nonFurFuriList1
+                    sortedList = insurerList
                 Else
-                    ' The grid reorders itself here. cigarList stays the empty ArrayList, so the
+                    ' The grid reorders itself here. sortedList stays the empty ArrayList, so the
                     ' write-back loop below does nothing.
                     Me.spr_BeforeInvoiceSevenSO.Sort(Me.spr_BeforeInvoiceSevenSO.Columns(e.ColumnIndex), ComponentModel.ListSortDirection.Ascending)
                 End If
@@ -84,52 +84,52 @@ Partial Public Class InvoiceSevenSOUserListControl
                 beforeSortFlag = False
             ElseIf beforeSortFlag = True Then
                 If e.ColumnIndex = 1 Then
-                    bankSortList = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where Not wbank.GetHurigana().Equals(String.Empty) Order By wbank.GetHurigana()).ToList()
-                    cigarSortList = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where wbank.GetHurigana().Equals(String.Empty) Order By wbank.GetHurigana()).ToList()
-                    For Each wbank As InvoiceSevenSO In cigarSortList
-                        bankSortList.Add(wbank)
+                    readingList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where Not entry.GetHurigana().Equals(String.Empty) Order By entry.GetHurigana()).ToList()
+                    blankReadingList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where entry.GetHurigana().Equals(String.Empty) Order By entry.GetHurigana()).ToList()
+                    For Each entry As InvoiceSevenSO In blankReadingList
+                        readingList.Add(entry)
                     Next
-                    cigarList = bankSortList
+                    sortedList = readingList
                 ElseIf e.ColumnIndex = 4 Then
-                    nonFurFuriList = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where Not wbank.GetCareStateKaindName().Equals(String.Empty) Order By wbank.GetCareStateKaindName()).ToList()
-                    furFuriList = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where wbank.GetCareStateKaindName().Equals(String.Empty) Order By wbank.GetCareStateKaindName()).ToList()
-                    For Each wbank As InvoiceSevenSO In furFuriList
-                        nonFurFuriList.Add(wbank)
+                    careStateList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where Not entry.GetCareStateKaindName().Equals(String.Empty) Order By entry.GetCareStateKaindName()).ToList()
+                    blankCareStateList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where entry.GetCareStateKaindName().Equals(String.Empty) Order By entry.GetCareStateKaindName()).ToList()
+                    For Each entry As InvoiceSevenSO In blankCareStateList
+                        careStateList.Add(entry)
                     Next
-                    cigarList = nonFurFuriList
+                    sortedList = careStateList
                 ElseIf e.ColumnIndex = 5 Then
-                    nonFurFuriList1 = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where Not wbank.GetHokensyaNo().Equals(String.Empty) Order By wbank.GetHokensyaNo()).ToList()
-                    furFuriList1 = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where wbank.GetHokensyaNo().Equals(String.Empty) Order By wbank.GetHokensyaNo()).ToList()
-                    For Each wbank As InvoiceSevenSO In furFuriList1
-                        nonFurFuriList1.Add(wbank)
+                    insurerList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where Not entry.GetHokensyaNo().Equals(String.Empty) Order By entry.GetHokensyaNo()).ToList()
+                    blankInsurerList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where entry.GetHokensyaNo().Equals(String.Empty) Order By entry.GetHokensyaNo()).ToList()
+                    For Each entry As InvoiceSevenSO In blankInsurerList
+                        insurerList.Add(entry)
                     Next
-                    cigarList = nonFurFuriList1
+                    sortedList = insurerList
                 Else
                     Me.spr_BeforeInvoiceSevenSO.Sort(Me.spr_BeforeInvoiceSevenSO.Columns(e.ColumnIndex), ComponentModel.ListSortDirection.Ascending)
                 End If
                 Me.beforeSortFlag = False
             ElseIf beforeSortFlag = False Then
                 If e.ColumnIndex = 1 Then
-                    bankSortList = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where Not wbank.GetHurigana().Equals(String.Empty) Order By wbank.GetHurigana() Descending).ToList()
-                    cigarSortList = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where wbank.GetHurigana().Equals(String.Empty) Order By wbank.GetHurigana() Descending).ToList()
-                    For Each wbank As InvoiceSevenSO In cigarSortList
-                        bankSortList.Add(wbank)
+                    readingList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where Not entry.GetHurigana().Equals(String.Empty) Order By entry.GetHurigana() Descending).ToList()
+                    blankReadingList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where entry.GetHurigana().Equals(String.Empty) Order By entry.GetHurigana() Descending).ToList()
+                    For Each entry As InvoiceSevenSO In blankReadingList
+                        readingList.Add(entry)
                     Next
-                    cigarList = bankSortList
+                    sortedList = readingList
                 ElseIf e.ColumnIndex = 4 Then
-                    nonFurFuriList = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where Not wbank.GetCareStateKaindName().Equals(String.Empty) Order By wbank.GetCareStateKaindName() Descending).ToList()
-                    furFuriList = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where wbank.GetCareStateKaindName().Equals(String.Empty) Order By wbank.GetCareStateKaindName() Descending).ToList()
-                    For Each wbank As InvoiceSevenSO In furFuriList
-                        nonFurFuriList.Add(wbank)
+                    careStateList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where Not entry.GetCareStateKaindName().Equals(String.Empty) Order By entry.GetCareStateKaindName() Descending).ToList()
+                    blankCareStateList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where entry.GetCareStateKaindName().Equals(String.Empty) Order By entry.GetCareStateKaindName() Descending).ToList()
+                    For Each entry As InvoiceSevenSO In blankCareStateList
+                        careStateList.Add(entry)
                     Next
-                    cigarList = nonFurFuriList
+                    sortedList = careStateList
                 ElseIf e.ColumnIndex = 5 Then
-                    nonFurFuriList1 = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where Not wbank.GetHokensyaNo().Equals(String.Empty) Order By wbank.GetHokensyaNo() Descending).ToList()
-                    furFuriList1 = (From wbank As InvoiceSevenSO In bank.Cast(Of Object)() Where wbank.GetHokensyaNo().Equals(String.Empty) Order By wbank.GetHokensyaNo() Descending).ToList()
-                    For Each wbank As InvoiceSevenSO In furFuriList1
-                        nonFurFuriList1.Add(wbank)
+                    insurerList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where Not entry.GetHokensyaNo().Equals(String.Empty) Order By entry.GetHokensyaNo() Descending).ToList()
+                    blankInsurerList = (From entry As InvoiceSevenSO In rowList.Cast(Of Object)() Where entry.GetHokensyaNo().Equals(String.Empty) Order By entry.GetHokensyaNo() Descending).ToList()
+                    For Each entry As InvoiceSevenSO In blankInsurerList
+                        insurerList.Add(entry)
                     Next
-                    cigarList = nonFurFuriList1
+                    sortedList = insurerList
                 Else
                     Me.spr_BeforeInvoiceSevenSO.Sort(Me.spr_BeforeInvoiceSevenSO.Columns(e.ColumnIndex), ComponentModel.ListSortDirection.Descending)
                 End If
@@ -137,10 +137,10 @@ Partial Public Class InvoiceSevenSOUserListControl
             End If
 
             Dim nPoint As Integer = 0
-            If cigarList IsNot Nothing OrElse cigarList.Count > 0 Then
+            If sortedList IsNot Nothing OrElse sortedList.Count > 0 Then
                 ' Values are written into the existing rows in list order and the row count does
                 ' not change. Cell and row styles stay with the row position, not with the user.
-                For Each k As InvoiceSevenSO In cigarList
+                For Each k As InvoiceSevenSO In sortedList
                     'データを行に設定する
                     Me.spr_BeforeInvoiceSevenSO.Rows(nPoint).Cells(0).Value = k.GetCheckFlg
                     Me.spr_BeforeInvoiceSevenSO.Rows(nPoint).Cells(0).Selected = True
