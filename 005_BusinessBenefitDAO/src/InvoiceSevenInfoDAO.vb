@@ -218,17 +218,13 @@ Public Class InvoiceSevenInfoDAO
         sql.Append("    MEI1.DB_TNI_TNK, ")
         sql.Append("    SYU1.DB_HKNTNIGKI_SUU, ")
         sql.Append("    SYU1.DB_HKNSKY_GAK, ")
-        'Bug（#2414）No.23_ADD_STR
         sql.Append("    MST.DB_SGN_SUU, ")
         sql.Append("    MST.DB_SNT_SUU  ")
-        'Bug（#2414）No.23_ADD_END
         sql.Append("FROM ")
         sql.Append("    T3KHN01 AS KHN1, ")
         sql.Append("    T3MEI01 AS MEI1, ")
         sql.Append("    T3SYU01 AS SYU1, ")
-        'Bug（#2414）No.23_ADD_STR
         sql.Append("    T1MST04 AS MST,  ")
-        'Bug（#2414）No.23_ADD_END
 
         sql.Append("    KHN1 INNER JOIN MEI1 ON ( KHN1.DB_JGS_BAN = MEI1.DB_JGS_BAN ")
         sql.Append("    AND KHN1.DB_SVSTKY_YMM = MEI1.DB_SVSTKY_YMM ")
@@ -246,7 +242,6 @@ Public Class InvoiceSevenInfoDAO
         sql.Append("    AND KHN1.DB_HHS_BAN = SYU1.DB_HHS_BAN ")
         sql.Append("    AND KHN1.DB_PWI_BAN = SYU1.DB_PWI_BAN ) ")
         sql.Append("WHERE ")
-        'Bug（#2414）No.23_ADD_STR
         sql.Append("        MEI1.DB_SVSSYU_COD = MST.DB_SVSSYU_COD ")
         sql.Append("    AND MEI1.DB_SVSKMK_COD = MST.DB_SVSKMK_COD ")
         ' Appending '01' turns the service month into its first day so it can be compared with
@@ -255,7 +250,6 @@ Public Class InvoiceSevenInfoDAO
         ' fixed-width digit layout.
         sql.Append("    AND KHN1.DB_SVSTKY_YMM + '01' >= MST.DB_TKYSTA_YMD ")
         sql.Append("    AND KHN1.DB_SVSTKY_YMM + '01' <= MST.DB_TKYEND_YMD ")
-        'Bug（#2414）No.23_ADD_END
 
         sql.Append("    AND KHN1.DB_JGS_BAN = ?  ")
         sql.Append("    AND KHN1.DB_SVSTKY_YMM = ? ")
@@ -555,10 +549,8 @@ Public Class InvoiceSevenInfoDAO
         basicInfo.SetTimes(DBUtil.ToInt(dataReader("DB_DAYKAI_SUU")))
         basicInfo.SetServiceUnitageTotal(DBUtil.ToInt(dataReader("DB_HKNTNIGKI_SUU")))
         basicInfo.SetServiceUnitage(DBUtil.ToInt(dataReader("DB_SVS_TNI")))
-        'Bug（#2414）No.23_ADD_STR
         basicInfo.SetLimitCount(DBUtil.ToInt(dataReader("DB_SGN_SUU")))
         basicInfo.SetCalcPriod(DBUtil.ToStr(dataReader("DB_SNT_SUU")))
-        'Bug（#2414）No.23_ADD_END
         Return basicInfo
     End Function
 

@@ -40,7 +40,6 @@ Partial Public Class BenefitInputControl
 
     End Sub
 
-    '2021.10.08 START 297_共通#101(背景色関連)
     Private Sub SetControl(mode As Integer)
         'シートビュー選択行をリセット
         Me.SetSheetViewAddSelection(Me.spr_JigyosyoList, 0)
@@ -103,7 +102,6 @@ Partial Public Class BenefitInputControl
                 spr_JigyosyoList.Enabled = False
         End Select
     End Sub
-    '2021.10.08 END 297_共通#101(背景色関連)
 
     ''' <summary>
     ''' 利用者情報コントロール設定
@@ -160,7 +158,6 @@ Partial Public Class BenefitInputControl
         End Select
     End Sub
 
-    '2021.10.08 START 297_共通#101(背景色関連)
     ''' <summary>
     ''' サービス情報コントロール設定
     ''' </summary>
@@ -189,7 +186,6 @@ Partial Public Class BenefitInputControl
                 Me.btn_Down.Enabled = True
         End Select
     End Sub
-    '2021.10.08 END 297_共通#101(背景色関連)
 
 #Region "Button_Click "
     ''' <summary>
@@ -332,7 +328,6 @@ Partial Public Class BenefitInputControl
     ''' 解除ボタン、クリック時処理
     ''' </summary>
     ''' <remarks></remarks>
-    '2021.10.08 START 297_共通#101(背景色関連)
     Private Sub btn_Cancellation_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Cancellation.Click
         Try
             '未選択の場合
@@ -357,7 +352,6 @@ Partial Public Class BenefitInputControl
 
         End Try
     End Sub
-    '2021.10.08 END 297_共通#101(背景色関連)
 
 
 #End Region
@@ -391,7 +385,6 @@ Partial Public Class BenefitInputControl
     ''' Combo委託居宅介護支援事業所、選択値変更時処理
     ''' </summary>
     ''' <remarks></remarks>
-    '2021.10.08 START 297_共通#101(背景色関連)
     Private Sub icmb_ConsignmentOffice_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles icmb_ConsignmentOffice.SelectedIndexChanged
         If Not (Me.icmb_ConsignmentOffice.SelectedItem Is Nothing) _
             AndAlso eventCtl Then
@@ -402,7 +395,6 @@ Partial Public Class BenefitInputControl
 
         End If
     End Sub
-    '2021.10.08 END 297_共通#101(背景色関連)
 
 #End Region
 
@@ -767,7 +759,6 @@ Partial Public Class BenefitInputControl
     ''' Combo委託居宅介護支援事業所、キーダウン時処理
     ''' </summary>
     ''' <remarks></remarks>
-    '2021.10.08 START 297_共通#101(背景色関連)
     Private Sub icmb_ConsignmentOffice_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles icmb_ConsignmentOffice.KeyDown
         If e.KeyCode = Keys.Delete Then
             Me.icmb_ConsignmentOffice.SelectedIndex = -1
@@ -779,7 +770,6 @@ Partial Public Class BenefitInputControl
 
         End If
     End Sub
-    '2021.10.08 END 297_共通#101(背景色関連)
 
 #End Region
 

@@ -346,7 +346,7 @@ Partial Public Class InvoiceSevenUserListControl
             '画面タイトル設定
             lbl_Title.Text = titleName
 
-            '2015年新加算で追加(20150609TE_192)
+            '2015年新加算で追加
             '要支援者に対する通所介護費又は夜間対応型、地域密着型通所介護費の注（３）及び
             'その他、特定施設の加算について廃止する為、追加なし。
             icmb_ItakuRen.Visible = False     '追加なし(2015/04)

@@ -401,7 +401,6 @@ Partial Public Class InvoiceSevenUserListControl
             combo.BackColor = Color.White
         End If
 
-        ''6474対応に伴い、追加
         If combo.Items.Count > 0 Then
             '画面上で特定事業所を選択された場合も考慮し、今維持されている情報選択する
             If offerService.GetTokuteiJigyousyo = String.Empty Then
