@@ -110,9 +110,6 @@ Public Class BenefitPrintForm
             ' busy. The worker closes the preview when it finishes, and that ends the ShowDialog
             ' call.
             Dim blThread As New System.Threading.Thread(AddressOf PrintReport)
-            ' The preview's window handle is created first so the worker always hands its
-            ' results to the UI thread.
-            Dim previewHandle As IntPtr = PrintPreviewForm.Handle
             blThread.Start()
             PrintPreviewForm.ShowDialog()
             Application.DoEvents()

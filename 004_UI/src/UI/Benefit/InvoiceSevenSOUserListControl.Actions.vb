@@ -435,9 +435,6 @@ Partial Public Class InvoiceSevenSOUserListControl
         Dim previewThread As Threading.Thread = New Threading.Thread( _
         New Threading.ThreadStart(AddressOf PrintReport))
 
-        'ワーカースレッドからBeginInvokeできるようにプレビュー画面のハンドルを先に作成する
-        Dim previewHandle As IntPtr = Me.PrintPreviewForm.Handle
-
         '印刷プレビュー画面の表示
         previewThread.Start()
 

@@ -103,9 +103,6 @@ Namespace UI.Benefit
                         ' preview dialog below is shown modally; for any other offer the dialog
                         ' opens without starting it.
                         Dim thread As Threading.Thread = New Threading.Thread(New Threading.ThreadStart(AddressOf DoPrint2))
-                        ' The preview's window handle is created first so the worker always hands its
-                        ' results to the UI thread.
-                        Dim previewHandle As IntPtr = PrintPreviewForm.Handle
                         thread.Start()
                     End If
                     PrintPreviewForm.ShowDialog()

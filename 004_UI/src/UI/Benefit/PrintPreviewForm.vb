@@ -5,6 +5,8 @@ Namespace UI.Benefit
 
             ' この呼び出しは、Windows フォーム デザイナで必要です。
             InitializeComponent()
+            ' 印刷のスレッドは InvokeRequired を見て画面のスレッドへ渡すので、窓は表示より先に作っておく。
+            CreateHandle()
 
         End Sub
 
