@@ -585,10 +585,11 @@ Partial Public Class InvoiceSevenSOUserListControl
 
             '施設入居者の明細情報の取得-----------
             Try
-                ' A style that cannot be cast this way throws, the exception is ignored, and the
-                ' residence list keeps the value it already had.
+                ' A style that cannot be cast this way throws, and an empty residence list is
+                ' counted instead.
                 residenceDetailInfoList = CType(style, StyleInvoiceSevenSO).GetResidenceDetailInfoList
             Catch ex As Exception
+                residenceDetailInfoList = New ArrayList
             End Try
 
             '明細データは無いのか？    
