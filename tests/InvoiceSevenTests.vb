@@ -453,22 +453,28 @@ Public Class InvoiceSevenTests
         SetConditions(prevention)
         Create(prevention, "0000000003")
         prevention.Dispose()
+        ' 同じ月に送信済みの給付管理票（8121）があっても、様式第七の送信済には数えない
+        TestDb.Execute("INSERT INTO T3INF01 (DB_JGS_BAN, DB_KKNJHOSKB_BAN, DB_TSY_YMM, DB_SKYYMMJUN_BAN, DB_SKY_YMM, DB_SNDDATTIM_DAT) VALUES (?, '8121', '202511', 99, '202512', '20251210100000')", TestDb.OfficeNo)
         ' 開き直した画面で参照する
         Dim screen As InvoiceSevenUserListControl = Open("46", "202511")
         Try
             Dim after As DataGridView = Grid(screen, "spr_AfterInvoiceSeven")
             after.RowCount = 0
+            Dim sentEnabled As Boolean = True
             WithDialogs(Sub() ToolBar(screen, "tlb_btn_Open"),
                         Function(f)
+                            sentEnabled = CType(Member(f, "rdo_Transmission"), RadioButton).Enabled
                             Handler(f, "btn_Select_Click")
                             Return True
                         End Function)
+            Assert.False(sentEnabled)
             Assert.Equal(1, after.RowCount)
             Assert.Equal("0000000003", CStr(after.Rows(0).Cells(1).Value))
             Assert.True(CBool(Member(screen, "resultInvoiceSeven")))
             Assert.True(CType(Member(screen, "btn_Reference"), Button).Enabled)
         Finally
             screen.Dispose()
+            TestDb.Execute("DELETE FROM T3INF01 WHERE DB_KKNJHOSKB_BAN = '8121' AND DB_TSY_YMM = '202511' AND DB_SKYYMMJUN_BAN = 99")
         End Try
     End Sub
 

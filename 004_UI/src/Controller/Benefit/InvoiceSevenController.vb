@@ -68,13 +68,13 @@ Public Class InvoiceSevenController
 
         Dim claimYearInfo As Business.Sender.ClaimYearInfo = Business.Sender.ClaimYearInfo.GetInstance()
 
-        ' Sent claim years are fetched without the "7111" code and filtered only by service month.
+        ' Sent claim years of every code are fetched; only "7111" ones of the service month are kept.
         Dim allClaimYearList As IList = claimYearInfo.GetTransmissions(Business.Ledger.MOffice.OfficeLedger.GetInstance().GetLoginOffice())
         Dim claimYearList As IList = New ArrayList
 
         For Each claimYear As Business.Sender.TO.ClaimYear In allClaimYearList
 
-            If claimYear.GetServiceMonth().Equals(serviceMonth) Then
+            If claimYear.GetServiceMonth().Equals(serviceMonth) AndAlso claimYear.GetExchangeInfoIdentificationNo().Equals("7111") Then
                 claimYearList.Add(claimYear)
             End If
 

@@ -77,12 +77,12 @@ Public Class InvoiceSevenController
     Public Function GetTransmissionClaimYears(ByVal serviceMonth As String) As IList
         Dim office As Business.Ledger.MOffice.OfficeLedger = Business.Ledger.MOffice.OfficeLedger.GetInstance
         Dim claimYearInfo As Solratra.Zalvaria.Jigyosyo.Business.Sender.ClaimYearInfo = Solratra.Zalvaria.Jigyosyo.Business.Sender.ClaimYearInfo.GetInstance()
-        ' Unlike the unsent lookups, sent claim years are fetched without a kind filter.
+        ' Unlike the unsent lookups, sent claim years are fetched without a kind filter, so "7111" is checked below.
         Dim claimYears As IList = claimYearInfo.GetTransmissions(office.GetLoginOffice)
         ' A list is always returned, empty when no month matches, in the order of the source list.
         Dim retClaimYears As IList = New ArrayList
         For Each claimYear As Business.Sender.TO.ClaimYear In claimYears
-            If claimYear.GetServiceMonth.Equals(serviceMonth) Then
+            If claimYear.GetServiceMonth.Equals(serviceMonth) AndAlso claimYear.GetExchangeInfoIdentificationNo().Equals("7111") Then
                 retClaimYears.Add(claimYear)
             End If
         Next
